@@ -1159,7 +1159,7 @@ SerialPort_error:
         SerialPort1.Close()
         StartButton.Enabled = True
         StopButton.Enabled = False
-        StopButton.Text = GRStxtStop1
+        StopButton.Text = GRFCtxtStop1
         Timeok.Visible = False
         dateok.Visible = False
         suok.Visible = False

@@ -644,7 +644,7 @@ Partial Class SPuni
                 ' The row text is the file number and the image index is the count of files
                 ' loaded so far. The two differ as soon as a number is missing: with files 0,
                 ' 3 and 17 the rows read "0", "3" and "17" at indices 0, 1 and 2.
-                ListView1.Items.Add(mycount, mycount2)
+                ListView1.Items.Add(CStr(mycount), mycount2)
                 mycount2 = mycount2 + 1
             End If
             ' The loop stops at 256, so 255.bmp is the highest file probed and no index can

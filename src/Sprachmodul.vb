@@ -50,6 +50,7 @@ Module Sprachmodul
     ''' </summary>
     Public GRStxtersetzen1, GRStxtersetzen2 As String
     Public GRStxtDUE1 As String
+    Public GRStxtStop1 As String
     'Bei Schwelleneinstellung siehe GRStxtSU1, GRStxtSU2, GRStxtSU3, GRStxtSU4
     Public GRStxtSL1, GRStxtSL2, GRStxtSL3, GRStxtSL4 As String
 
