@@ -1,0 +1,115 @@
+Imports System.Collections.Concurrent
+Imports System.Diagnostics
+Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the tests' form work on one thread, as the program does: VB's default form instances
+''' (My.Forms) belong to the thread that uses them. While a test runs, a timer answers the
+''' program's modal dialogs: message boxes are recorded and closed, file dialogs take SaveAs.
+''' </summary>
+Friend Module Ui
+    Public ReadOnly Messages As New List(Of String)
+    ''' <summary>The answer a Yes/No message box gets.</summary>
+    Public Reply As DialogResult = DialogResult.Yes
+    ''' <summary>The path the next file dialog is given; Nothing cancels it.</summary>
+    Public SaveAs As String
+    ''' <summary>The program's default form instances on the UI thread.</summary>
+    Public ReadOnly Property Forms As Global.EvteRio.My.MyProject.MyForms
+        Get
+            Return Global.EvteRio.My.MyProject.Forms
+        End Get
+    End Property
+    Private ReadOnly Work As New BlockingCollection(Of Action)
+    Private UiThread As Thread
+    Private Sign As Sign
+    Private Line As Process
+
+    ''' <summary>Runs job on the UI thread, then disposes every form it left open.</summary>
+    Public Sub Run(job As Action)
+        If UiThread Is Nothing Then
+            UiThread = New Thread(AddressOf Pump) With {.IsBackground = True}
+            UiThread.SetApartmentState(ApartmentState.STA)
+            UiThread.Start()
+        End If
+        Dim failure As Exception = Nothing
+        Dim done As New ManualResetEventSlim
+        Work.Add(Sub()
+                     Messages.Clear()
+                     Try
+                         job()
+                     Catch ex As Exception
+                         failure = ex
+                     End Try
+                     For Each f In Application.OpenForms.Cast(Of Form).ToList
+                         f.Dispose()
+                     Next
+                     done.Set()
+                 End Sub)
+        If Not done.Wait(300000) Then Throw New TimeoutException("UI job")
+        If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+
+    Private Sub Pump()
+        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
+        Dim answer As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler answer.Tick, AddressOf AnswerDialogs
+        answer.Start()
+        Dim job As Action = Nothing
+        Do
+            If Work.TryTake(job, 20) Then job() Else Application.DoEvents()
+        Loop
+    End Sub
+
+    Private Function Field(o As Object, type As Type, name As String) As Object
+        Return type.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o)
+    End Function
+
+    Private Sub AnswerDialogs(sender As Object, e As EventArgs)
+        For Each f In Application.OpenForms.Cast(Of Form).ToList
+            If f.GetType.Name = "MessageBoxForm" AndAlso f.Visible Then
+                Messages.Add(f.Text & ": " & CStr(Field(f, f.GetType, "msgbox_text")))
+                Dim buttons = CType(Field(f, f.GetType, "msgbox_buttons"), MessageBoxButtons)
+                f.DialogResult = If(buttons = MessageBoxButtons.YesNo Or buttons = MessageBoxButtons.YesNoCancel, Reply, DialogResult.OK)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Answers a file dialog of the form under test with SaveAs, or cancels it.</summary>
+    Public Sub AnswerFileDialog(dialog As FileDialog)
+        Dim t = GetType(FileDialog)
+        Dim box = CType(Field(dialog, t, "form"), Form)
+        If box Is Nothing OrElse Not box.Visible Then Return
+        If SaveAs Is Nothing Then
+            box.DialogResult = DialogResult.Cancel
+        Else
+            CType(Field(dialog, t, "fileNameComboBox"), ComboBox).Text = SaveAs
+            t.GetMethod("OnClickOpenSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dialog, {Nothing, EventArgs.Empty})
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Puts a new stand-in sign on the line: socat links a pty pair as port (beside the tests,
+    ''' where Mono opens a relative port name) and port.sign, whose end the sign serves; with
+    ''' no model the line stays silent.
+    ''' </summary>
+    Public Function Connect(port As String, model As String, Optional version As String = "1.00", Optional typ As Integer = 0) As Sign
+        If Line IsNot Nothing AndAlso Not Line.HasExited Then Line.Kill() : Line.WaitForExit()
+        Dim dir = AppDomain.CurrentDomain.BaseDirectory
+        For Each name In {port, port & ".sign"}
+            File.Delete(Path.Combine(dir, name))
+        Next
+        Line = Process.Start(New ProcessStartInfo("socat", $"pty,rawer,echo=0,link={port} pty,rawer,echo=0,link={port}.sign") With {.WorkingDirectory = dir, .UseShellExecute = False})
+        Dim waited = 0
+        While Not File.Exists(Path.Combine(dir, port & ".sign")) And waited < 100
+            Thread.Sleep(50) : waited += 1
+        End While
+        If model Is Nothing Then Return Nothing
+        Sign = New Sign(model, version, typ)
+        Sign.Attach(Path.Combine(dir, port & ".sign"))
+        Return Sign
+    End Function
+End Module
