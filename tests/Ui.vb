@@ -74,18 +74,18 @@ Friend Module Ui
                 Messages.Add(f.Text & ": " & CStr(Field(f, f.GetType, "msgbox_text")))
                 Dim buttons = CType(Field(f, f.GetType, "msgbox_buttons"), MessageBoxButtons)
                 f.DialogResult = If(buttons = MessageBoxButtons.YesNo Or buttons = MessageBoxButtons.YesNoCancel, Reply, DialogResult.OK)
+            ElseIf f.GetType.Name = "DialogForm" AndAlso f.Visible AndAlso TypeOf Field(f, f.GetType, "owner") Is FileDialog Then
+                AnswerFileDialog(CType(Field(f, f.GetType, "owner"), FileDialog), f)
             End If
         Next
     End Sub
 
-    ''' <summary>Answers a file dialog of the form under test with SaveAs, or cancels it.</summary>
-    Public Sub AnswerFileDialog(dialog As FileDialog)
-        Dim t = GetType(FileDialog)
-        Dim box = CType(Field(dialog, t, "form"), Form)
-        If box Is Nothing OrElse Not box.Visible Then Return
+    ''' <summary>A file dialog takes SaveAs as if typed and confirmed, or is cancelled.</summary>
+    Private Sub AnswerFileDialog(dialog As FileDialog, box As Form)
         If SaveAs Is Nothing Then
             box.DialogResult = DialogResult.Cancel
         Else
+            Dim t = GetType(FileDialog)
             CType(Field(dialog, t, "fileNameComboBox"), ComboBox).Text = SaveAs
             t.GetMethod("OnClickOpenSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dialog, {Nothing, EventArgs.Empty})
         End If
