@@ -83,7 +83,7 @@ Public Class SP_Flash
             GoTo OK1
         End If
 Ungültige_Werte:
-        MessageBox.Show(GRStxtSchwellen1, GRStxtSchwellen2, _
+        MessageBox.Show(SPFlashtxtSchwellen1, SPFlashtxtSchwellen2, _
                         MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         GoTo ENDE
 OK1:
@@ -103,7 +103,7 @@ OK1:
         GoTo BT_Aufbaubeginn
 
 SERIAL_Ausnahme:
-        MessageBox.Show(GRStxtSchnittstelle1, GRStxtSchnittstelle2, _
+        MessageBox.Show(SPFlashtxtSchnittstelle1, SPFlashtxtSchnittstelle2, _
                         MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         GoTo ENDE
 
@@ -154,7 +154,7 @@ BT_Aufbaubeginn:
         Loop While SerialPort1.BytesToRead < 6 And count < 2
 
         If count = 2 Then
-            MessageBox.Show(GRStxtVerbindungsaufbau2, GRStxtVerbindungsaufbau1, _
+            MessageBox.Show(SPFlashtxtVerbindungsaufbau2, SPFlashtxtVerbindungsaufbau1, _
                             MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Else
 
@@ -166,14 +166,14 @@ BT_Aufbaubeginn:
 
                 If s <> "N OK" & vbCrLf Then
 
-                    MessageBox.Show(GRStxtVerbindungsaufbau3, GRStxtVerbindungsaufbau1, _
+                    MessageBox.Show(SPFlashtxtVerbindungsaufbau3, SPFlashtxtVerbindungsaufbau1, _
                                     MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                     GoTo ENDE
 
                 End If
             Else
-                MessageBox.Show(GRStxtVerbindungsaufbau4, GRStxtVerbindungsaufbau1, _
+                MessageBox.Show(SPFlashtxtVerbindungsaufbau4, SPFlashtxtVerbindungsaufbau1, _
                                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                 GoTo ENDE
@@ -195,7 +195,7 @@ BT_Aufbaubeginn:
 
             If Timer1.Enabled = False Then  'Timer abgelaufen
 
-                MessageBox.Show(GRStxtAnzDS2, GRStxtAnzDS1, _
+                MessageBox.Show(SPFlashtxtAnzDS2, SPFlashtxtAnzDS1, _
                                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                 GoTo ENDE
@@ -208,7 +208,7 @@ BT_Aufbaubeginn:
 
                     If Mid(s, 1, 3) <> "HEX" Then
 
-                        MessageBox.Show(GRStxtAnzDS3, GRStxtAnzDS1, _
+                        MessageBox.Show(SPFlashtxtAnzDS3, SPFlashtxtAnzDS1, _
                                         MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                         GoTo ENDE
@@ -217,7 +217,7 @@ BT_Aufbaubeginn:
 
                 Else
 
-                    MessageBox.Show(GRStxtAnzDS4, GRStxtAnzDS1, _
+                    MessageBox.Show(SPFlashtxtAnzDS4, SPFlashtxtAnzDS1, _
                                     MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                     GoTo ENDE
@@ -243,16 +243,16 @@ BT_Aufbaubeginn:
                 ' Define der Speicherdateityp
                 Do
 
-                    CommonDialog1.filename = GRStxtneu 'init filename
+                    CommonDialog1.filename = SPFlashtxtneu 'init filename
 
-                    CommonDialog1.filter = GRStxtDateien
+                    CommonDialog1.filter = SPFlashtxtDateien
 
                     If CommonDialog1.ShowDialog() = DialogResult.OK Then
 
                         If CommonDialog1.CheckFileExists = True Then
                             ' Meldung senden durch erneuten Speichervorgang 
                             ' selben Dateiname würde wiedrüberschrieben
-                            down = MessageBox.Show(GRStxtersetzen1 & CommonDialog1.FileName & GRStxtersetzen2, _
+                            down = MessageBox.Show(SPFlashtxtersetzen1 & CommonDialog1.FileName & SPFlashtxtersetzen2, _
                                                    "Garlavo GRS", _
                                                    MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation)
 
@@ -387,7 +387,7 @@ Ordnexist:
                 ' means the transfer ended by timeout, or no first byte arrived.
                 If Timer1.Enabled = False Then
 
-                    MessageBox.Show(GRStxtDUE1, "Garlavo SRA", _
+                    MessageBox.Show(SPFlashtxtDUE1, "Garlavo SRA", _
                                     MessageBoxButtons.OK, MessageBoxIcon.Hand)
 
                     GoTo ENDE
@@ -420,7 +420,7 @@ Ordnexist:
 
                 If Timer1.Enabled = False Then
 
-                    MessageBox.Show(GRStxtLL2, GRStxtLL1, _
+                    MessageBox.Show(SPFlashtxtLL2, SPFlashtxtLL1, _
                                     MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                     GoTo ENDE
@@ -434,7 +434,7 @@ Ordnexist:
                         If s = "L?" & vbCrLf & "OK" & vbCrLf Then
                             Me.memoryok.Visible = True
                         Else
-                            MessageBox.Show(GRStxtLL3, GRStxtLL1, _
+                            MessageBox.Show(SPFlashtxtLL3, SPFlashtxtLL1, _
                                             MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                             GoTo ENDE
@@ -442,7 +442,7 @@ Ordnexist:
 
                     Else
 
-                        MessageBox.Show(GRStxtLL4, GRStxtLL1, _
+                        MessageBox.Show(SPFlashtxtLL4, SPFlashtxtLL1, _
                                         MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                         GoTo ENDE
@@ -489,7 +489,7 @@ Ordnexist:
 
             If Timer1.Enabled = False Then
 
-                MessageBox.Show(GRStxtZeit2, GRStxtZeit1, _
+                MessageBox.Show(SPFlashtxtZeit2, SPFlashtxtZeit1, _
                                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                 GoTo ENDE
@@ -505,7 +505,7 @@ Ordnexist:
                         Me.Timeok.Visible = True
 
                     Else
-                        MessageBox.Show(GRStxtZeit3, GRStxtZeit1, _
+                        MessageBox.Show(SPFlashtxtZeit3, SPFlashtxtZeit1, _
                                         MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                         GoTo ENDE
@@ -513,7 +513,7 @@ Ordnexist:
                     End If
 
                 Else
-                    MessageBox.Show(GRStxtZeit4, GRStxtZeit1, _
+                    MessageBox.Show(SPFlashtxtZeit4, SPFlashtxtZeit1, _
                                     MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                     GoTo ENDE
@@ -553,7 +553,7 @@ Ordnexist:
 
             If Timer1.Enabled = False Then
 
-                MessageBox.Show(GRStxtDatum2, GRStxtDatum1, _
+                MessageBox.Show(SPFlashtxtDatum2, SPFlashtxtDatum1, _
                                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                 GoTo ENDE
@@ -571,7 +571,7 @@ Ordnexist:
 
                     Else
 
-                        MessageBox.Show(GRStxtDatum3, GRStxtDatum1, _
+                        MessageBox.Show(SPFlashtxtDatum3, SPFlashtxtDatum1, _
                                         MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                         GoTo ENDE
@@ -579,7 +579,7 @@ Ordnexist:
 
                 Else
 
-                    MessageBox.Show(GRStxtDatum4, GRStxtDatum1, _
+                    MessageBox.Show(SPFlashtxtDatum4, SPFlashtxtDatum1, _
                                     MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                     GoTo ENDE
@@ -617,7 +617,7 @@ Ordnexist:
 
             If Timer1.Enabled = False Then
 
-                MessageBox.Show(GRStxtSU2, GRStxtSU1, _
+                MessageBox.Show(SPFlashtxtSU2, SPFlashtxtSU1, _
                                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                 GoTo ENDE
@@ -634,14 +634,14 @@ Ordnexist:
 
                     Else
 
-                        MessageBox.Show(GRStxtSU3, GRStxtSU1, _
+                        MessageBox.Show(SPFlashtxtSU3, SPFlashtxtSU1, _
                                         MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                         GoTo ENDE
                     End If
                 Else
 
-                    MessageBox.Show(GRStxtSU4, GRStxtSU1, _
+                    MessageBox.Show(SPFlashtxtSU4, SPFlashtxtSU1, _
                                     MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                     GoTo ENDE
@@ -681,7 +681,7 @@ Ordnexist:
 
             If Timer1.Enabled = False Then
 
-                MessageBox.Show(GRStxtSN2, GRStxtSN1, _
+                MessageBox.Show(SPFlashtxtSN2, SPFlashtxtSN1, _
                                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
             Else
@@ -708,7 +708,7 @@ Ordnexist:
 
                     Else
 
-                        MessageBox.Show(GRStxtSN3, GRStxtSN1, _
+                        MessageBox.Show(SPFlashtxtSN3, SPFlashtxtSN1, _
                                         MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                         GoTo ENDE
@@ -717,7 +717,7 @@ Ordnexist:
 
                 Else
 
-                    MessageBox.Show(GRStxtSN4, GRStxtSN1, _
+                    MessageBox.Show(SPFlashtxtSN4, SPFlashtxtSN1, _
                                     MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                     GoTo ENDE
@@ -735,7 +735,7 @@ ENDE:
         Cursor = Cursors.Default
 
         If SerialPort1.IsOpen = True Then SerialPort1.Close() 'schließt COM-Port
-        StopButton.Text = GRStxtschliessen
+        StopButton.Text = SPFlashtxtschliessen
         Exit Sub
 
 PROGRAMM_Ausnahme:
