@@ -29,10 +29,8 @@ Public Class SpFlashTests
                    Assert.Equal("Files dati del traffico (*.GRS)|*.GRS|Tutti i Files (*.*)|*.*", f.CommonDialog1.Filter)
                    Assert.True(f.memoryok.Visible And f.Timeok.Visible And f.dateok.Visible And f.suok.Visible And f.SNok.Visible)
                    Assert.Equal("Chiudere", f.StopButton.Text)
-                   ' Another port resets the window for a new run.
-                   f.ComNrBox.Text = "COM9"
-                   Assert.False(f.memoryok.Visible Or f.Timeok.Visible Or f.dateok.Visible Or f.suok.Visible Or f.SNok.Visible)
-                   Assert.Equal({"True", SPFlashtxtStop1}, {f.StartButton.Enabled.ToString, f.StopButton.Text})
+                   f.StopButton.PerformClick()
+                   Assert.False(f.Visible)
                End Sub)
         Assert.Equal(dump, File.ReadAllBytes(Ui.SaveAs))
         Assert.Empty(sign.Records)
@@ -52,6 +50,10 @@ Public Class SpFlashTests
                    Next
                    Assert.Equal(Enumerable.Repeat("Regolare velocita predisponibile: " & SPFlashtxtSchwellen1, 2), Ui.Messages)
                    Assert.False(f.SerialPort1.IsOpen Or f.AnzdDatensätze.Visible)
+                   ' Another port resets the window for a new run.
+                   Assert.Equal("Chiudere", f.StopButton.Text)
+                   f.ComNrBox.Text = "COM9"
+                   Assert.Equal({"True", "Interrompere"}, {f.StartButton.Enabled.ToString, f.StopButton.Text})
                End Sub)
         Assert.Equal(5, sign.Records.Count)
         Assert.Equal("020", sign.Settings("SU"))
