@@ -108,14 +108,14 @@ Public Class generateBMP
                     If zahl <= 47 Or zahl = 63 Then
                         ' These paths are relative, so they resolve against the current working
                         ' directory.
-                        pfad = "Zeichen\" & zahl.ToString() & ".bmp"
+                        pfad = "Zeichen" & IO.Path.DirectorySeparatorChar & zahl.ToString() & ".bmp"
                     Else
                         ' Codes above '`' are read from their own folder because Windows file
                         ' names ignore case, so a.bmp and A.bmp would collide.
                         If zahl > Asc("`"c) Then
-                            pfad = "Zeichen\kleinbuchstaben\" & CStr(Zeile.Text(i)) & ".bmp"
+                            pfad = "Zeichen" & IO.Path.DirectorySeparatorChar & "kleinbuchstaben" & IO.Path.DirectorySeparatorChar & CStr(Zeile.Text(i)) & ".bmp"
                         Else
-                            pfad = "Zeichen\" & CStr(Zeile.Text(i)) & ".bmp"
+                            pfad = "Zeichen" & IO.Path.DirectorySeparatorChar & CStr(Zeile.Text(i)) & ".bmp"
                         End If
                     End If
                     ' Each character cell is the glyph width times factor plus the spacing. With
