@@ -9,7 +9,8 @@ Imports System.Threading
 ''' <summary>
 ''' Runs the tests' form work on one thread, as the program does: VB's default form instances
 ''' (My.Forms) belong to the thread that uses them. While a test runs, a timer answers the
-''' program's modal dialogs: message boxes are recorded and closed, file dialogs take SaveAs.
+''' program's modal dialogs: message boxes are recorded and closed, file dialogs take SaveAs,
+''' colour dialogs Colour.
 ''' </summary>
 Friend Module Ui
     Public ReadOnly Messages As New List(Of String)
@@ -17,6 +18,8 @@ Friend Module Ui
     Public Reply As DialogResult = DialogResult.Yes
     ''' <summary>The path the next file dialog is given; Nothing cancels it.</summary>
     Public SaveAs As String
+    ''' <summary>The colour the next colour dialog is given.</summary>
+    Public Colour As Color = Color.White
     ''' <summary>The program's default form instances on the UI thread.</summary>
     Public ReadOnly Property Forms As Global.EvteRio.My.MyProject.MyForms
         Get
@@ -76,6 +79,9 @@ Friend Module Ui
                 f.DialogResult = If(buttons = MessageBoxButtons.YesNo Or buttons = MessageBoxButtons.YesNoCancel, Reply, DialogResult.OK)
             ElseIf f.GetType.Name = "DialogForm" AndAlso f.Visible AndAlso TypeOf Field(f, f.GetType, "owner") Is FileDialog Then
                 AnswerFileDialog(CType(Field(f, f.GetType, "owner"), FileDialog), f)
+            ElseIf f.GetType.Name = "DialogForm" AndAlso f.Visible AndAlso TypeOf Field(f, f.GetType, "owner") Is ColorDialog Then
+                CType(Field(f, f.GetType, "owner"), ColorDialog).Color = Colour
+                f.DialogResult = DialogResult.OK
             End If
         Next
     End Sub
