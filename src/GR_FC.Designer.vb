@@ -1053,6 +1053,7 @@ Partial Class GR_FC
         Me.Blinken_SL2_CheckBox.TabIndex = 73
         Me.Blinken_SL2_CheckBox.Text = "Blinken nur über Schwelle 2"
         Me.Blinken_SL2_CheckBox.UseVisualStyleBackColor = False
+        Me.Blinken_SL2_CheckBox.Visible = False
         '
         'GR_FC
         '
