@@ -17,6 +17,8 @@ Friend Module Ui
     Public Reply As DialogResult = DialogResult.Yes
     ''' <summary>The path the next file dialog is given; Nothing cancels it.</summary>
     Public SaveAs As String
+    ''' <summary>The colour a colour dialog is closed with.</summary>
+    Public Colour As Color
     ''' <summary>The program's default form instances on the UI thread.</summary>
     Public ReadOnly Property Forms As Global.EvteRio.My.MyProject.MyForms
         Get
@@ -76,6 +78,9 @@ Friend Module Ui
                 f.DialogResult = If(buttons = MessageBoxButtons.YesNo Or buttons = MessageBoxButtons.YesNoCancel, Reply, DialogResult.OK)
             ElseIf f.GetType.Name = "DialogForm" AndAlso f.Visible AndAlso TypeOf Field(f, f.GetType, "owner") Is FileDialog Then
                 AnswerFileDialog(CType(Field(f, f.GetType, "owner"), FileDialog), f)
+            ElseIf f.GetType.Name = "DialogForm" AndAlso f.Visible AndAlso TypeOf Field(f, f.GetType, "owner") Is ColorDialog Then
+                CType(Field(f, f.GetType, "owner"), ColorDialog).Color = Colour
+                f.DialogResult = DialogResult.OK
             End If
         Next
     End Sub
