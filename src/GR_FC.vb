@@ -170,9 +170,9 @@ start_comm_OK:
             Timer1.Enabled = True
             intTest += 1
         Loop Until SerialPort1.BytesToRead >= 6 Or intTest = 2
-        ' After two tries only the warning is shown. The Else branch holding all further steps is
-        ' skipped, and the code falls through to error_this.
-        If intTest = 2 Then
+        ' When the second try also got no reply only the warning is shown. The Else branch holding
+        ' all further steps is skipped, and the code falls through to error_this.
+        If intTest = 2 And SerialPort1.BytesToRead < 6 Then
             System.Windows.Forms.MessageBox.Show(GRFCtxtVerbindungsaufbau2, GRFCtxtVerbindungsaufbau1, Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Warning)
         Else
 

@@ -15,7 +15,7 @@ Public Class GrTests
 
     ''' <summary>The sign's clock was set from the PC clock, the file holds the dump, memory is empty.</summary>
     Private Sub AssertSession(sign As Sign, records As Byte(), marks As Control())
-        Assert.Empty(Ui.Messages)
+        Assert.Equal("", String.Join("|", Ui.Messages))
         Assert.All(marks, Sub(c) Assert.True(c.Visible, c.Name))
         Assert.InRange((Now - sign.Clock).TotalSeconds, 0, 90)
         Assert.Equal(records.Concat(Enumerable.Repeat(CByte(&H1A), 10)), File.ReadAllBytes(Saved))
@@ -42,7 +42,7 @@ Public Class GrTests
                    f.DUE_überspringen.Checked = True : f.blinkend.Checked = False
                    Ui.SaveAs = Nothing
                    f.StartButton.PerformClick()
-                   Assert.Empty(Ui.Messages)
+                   Assert.Equal("", String.Join("|", Ui.Messages))
                    Assert.Equal("0", f.AnzdDatensätze.Text)
                    Assert.True(f.SHok.Visible)
                    Assert.Equal("000", sign.Settings("SB"))
@@ -98,6 +98,35 @@ Public Class GrTests
     End Sub
 
     <Fact>
+    Public Sub GrFc_ByHand_HandshakeAnsweredOnSecondTry()
+        Ui.Connect("COM8", Nothing)
+        Dim line = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "COM8.sign")
+        Dim sign As New Sign("GRM", "5.2", 7)
+        Dim late As New Threading.Thread(Sub()
+                                             Using s As New FileStream(line, FileMode.Open, FileAccess.Read, FileShare.ReadWrite, 1)
+                                                 s.ReadByte() : s.ReadByte() ' the first "n" goes unanswered
+                                                 sign.Attach(line)
+                                             End Using
+                                             sign.Send("N OK" & vbCrLf)
+                                         End Sub)
+        late.Start()
+        Ui.Run(Sub()
+                   Dim s = Forms.SelectDevice
+                   s.Show()
+                   s.Autodetect.Checked = False
+                   s.ComNrBox.Text = "COM8"
+                   s.GR_FC_Rbutton.Checked = True
+                   s.OK_Button.PerformClick()
+                   Dim f = Forms.GR_FC
+                   f.DUE_überspringen.Checked = True : f.Speicher_löschen.Checked = False
+                   f.StartButton.PerformClick()
+                   Assert.Equal("", String.Join("|", Ui.Messages))
+                   Assert.True(f.C3OK.Visible)
+               End Sub)
+        late.Join()
+    End Sub
+
+    <Fact>
     Public Sub GrFc_OldFirmware_BadThresholdSendsNothing_NoSecondBlinkBox()
         Dim sign = Ui.Connect("COM8", "GRM", "4.2", 7)
         Ui.Run(Sub()
@@ -112,7 +141,7 @@ Public Class GrTests
                    Ui.Messages.Clear()
                    f.SU.Text = "20" : f.Blinken_SL2_CheckBox.Checked = True : f.DUE_überspringen.Checked = True
                    f.StartButton.PerformClick()
-                   Assert.Empty(Ui.Messages)
+                   Assert.Equal("", String.Join("|", Ui.Messages))
                    Assert.True(f.C3OK.Visible)
                    Assert.False(f.blsl2ok.Visible)
                    Assert.Equal("012", sign.Settings("SB"))
