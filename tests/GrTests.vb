@@ -33,6 +33,7 @@ Public Class GrTests
                    f.SU.Text = "30" : f.SO.Text = "150" : f.SL2.Text = "77" : f.SH100.Checked = True
                    f.StartButton.PerformClick()
                    Assert.Equal("2", f.AnzdDatensätze.Text)
+                   Assert.Equal(100, f.DUEProgressBar.Value)
                    AssertSession(sign, records, {f.memoryok, f.Timeok, f.dateok, f.suok, f.sook, f.sbok, f.blsl2ok, f.SL2OK, f.SNok, f.SHok})
                    Assert.Equal({"030", "150", "077", "076", "001", "4"}, {"SU", "SO", "SL2", "SB", "SN", "SH"}.Select(Function(k) sign.Settings(k)))
 
