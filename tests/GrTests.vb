@@ -110,7 +110,7 @@ Public Class GrTests
                                              End Using
                                              sign.Send("N OK" & vbCrLf)
                                          End Sub)
-        late.Start()
+        late.IsBackground = True : late.Start()
         Ui.Run(Sub()
                    Dim s = Forms.SelectDevice
                    s.Show()
@@ -124,7 +124,7 @@ Public Class GrTests
                    Assert.Equal("", String.Join("|", Ui.Messages))
                    Assert.True(f.C3OK.Visible)
                End Sub)
-        late.Join()
+        Assert.True(late.Join(5000))
     End Sub
 
     <Fact>
