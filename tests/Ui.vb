@@ -104,6 +104,7 @@ Friend Module Ui
     ''' </summary>
     Public Function Connect(port As String, model As String, Optional version As String = "1.00", Optional typ As Integer = 0) As Sign
         If Line IsNot Nothing AndAlso Not Line.HasExited Then Line.Kill() : Line.WaitForExit()
+        If Line Is Nothing Then AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not Line.HasExited Then Line.Kill()
         Dim dir = AppDomain.CurrentDomain.BaseDirectory
         For Each name In {port, port & ".sign"}
             File.Delete(Path.Combine(dir, name))
