@@ -44,7 +44,7 @@ Public Class Sign
     ''' <summary>Zones and WT masks: GR33 always, other models from firmware 6.198 (read as 6.2).</summary>
     Public ReadOnly Property V62 As Boolean
         Get
-            Return Typ = 132 Or Typ = 134 Or Typ = 166 Or Val(Version) >= 6.198
+            Return Typ = 132 Or Typ = 134 Or Typ = 166 Or Val(Left(Version, 3)) >= 6.198
         End Get
     End Property
 
