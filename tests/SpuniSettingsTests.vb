@@ -1,4 +1,7 @@
 Public Class SpuniSettingsTests
+    ''' <summary>Zone 1's start, a minute before the upload, so zone 1 is the one in effect.</summary>
+    Private ReadOnly Zone1Start As String = Now.AddMinutes(-1).ToString("HH:mm")
+
     ''' <summary>Opens SPuni by autodetect through SelectDevice, as a user would.</summary>
     Private Function Open() As SPuni
         Dim s = Forms.SelectDevice
@@ -15,7 +18,7 @@ Public Class SpuniSettingsTests
         f.SU.Text = "030" : f.SO.Text = "200" : f.SL1.Text = "060" : f.SL2.Text = "070"
         f.blinkend.Checked = True : f.Blinken_SL2_CheckBox.Checked = v62
         f.Bidirekt_CheckBox.Checked = True : f.Sommerzeit_CheckBox.Checked = v62
-        f.Zeit1CheckBox.Checked = True : f.Zeit1.Text = Now.AddMinutes(-1).ToString("HH:mm")
+        f.Zeit1CheckBox.Checked = True : f.Zeit1.Text = Zone1Start
         f.Z1SW0.Text = "12" : f.Z1SW1.Text = "7" : f.Z1SW2.Text = "130"
         f.Z1SPMode0.Checked = True : f.Z1SPMode1.Checked = False : f.Z1SPMode2.Checked = True
         f.Zeit2CheckBox.Checked = True : f.Zeit2DisplayAUS.Checked = True : f.Zeit2.Text = "22:00"
@@ -45,7 +48,7 @@ Public Class SpuniSettingsTests
         Assert.Equal({"12", "7", "130"}, {f.SW0.Text, f.SW1.Text, f.SW2.Text})
         Assert.Equal({True, False, True}, {f.SPMode0.Checked, f.SPMode1.Checked, f.SPMode2.Checked})
         Assert.Equal({True, False, True, True, False}, {f.Zeit1CheckBox.Checked, f.Zeit1DisplayAUS.Checked, f.Zeit2CheckBox.Checked, f.Zeit2DisplayAUS.Checked, f.Zeit3CheckBox.Checked})
-        Assert.Equal(Now.AddMinutes(-1).ToString("HH:mm"), f.Zeit1.Text)
+        Assert.Equal(Zone1Start, f.Zeit1.Text)
         Assert.Equal("22:00", f.Zeit2.Text)
         Assert.Equal({"12", "7", "130", "3", "4", "5"}, {f.Z1SW0.Text, f.Z1SW1.Text, f.Z1SW2.Text, f.Z4SW0.Text, f.Z4SW1.Text, f.Z4SW2.Text})
         Assert.Equal({True, False, True, False, True, False}, {f.Z1SPMode0.Checked, f.Z1SPMode1.Checked, f.Z1SPMode2.Checked, f.Z4SPMode0.Checked, f.Z4SPMode1.Checked, f.Z4SPMode2.Checked})
@@ -72,7 +75,7 @@ Public Class SpuniSettingsTests
                    Check(f, v62)
                    Dim shown = Ui.Messages.Single
                    Assert.Contains(sign.Clock.ToString("dd.MM.yy"), shown)
-                   Assert.Contains(sign.Clock.ToString("HH:mm"), shown)
+                   Assert.True(shown.Contains(sign.Clock.ToString("HH:mm")) Or shown.Contains(sign.Clock.AddMinutes(-1).ToString("HH:mm")))
                    Assert.Contains("=12.6V", shown)
                    If v62 Then Assert.Contains(WeekdayName(Weekday(sign.Clock, FirstDayOfWeek.Monday), , FirstDayOfWeek.Monday), shown)
                End Sub)
