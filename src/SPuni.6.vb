@@ -235,17 +235,17 @@ Partial Public Class SPuni
         ' Universeller Suchpfad
         Select Case Devicename
             Case "Speedpacer 1168"
-                mydir = System.AppDomain.CurrentDomain.BaseDirectory & "Bitmaps Speedpacer 1168" & IO.Path.DirectorySeparatorChar
+                mydir = IO.Path.Combine(System.AppDomain.CurrentDomain.BaseDirectory, "Bitmaps Speedpacer 1168") & IO.Path.DirectorySeparatorChar
             Case "Speedpacer 2368"
-                mydir = System.AppDomain.CurrentDomain.BaseDirectory & "Bitmaps Speedpacer 2368" & IO.Path.DirectorySeparatorChar
+                mydir = IO.Path.Combine(System.AppDomain.CurrentDomain.BaseDirectory, "Bitmaps Speedpacer 2368") & IO.Path.DirectorySeparatorChar
             Case "Speedpacer 2390"
-                mydir = System.AppDomain.CurrentDomain.BaseDirectory & "Bitmaps Speedpacer 2390" & IO.Path.DirectorySeparatorChar
+                mydir = IO.Path.Combine(System.AppDomain.CurrentDomain.BaseDirectory, "Bitmaps Speedpacer 2390") & IO.Path.DirectorySeparatorChar
             Case "Speedpacer 4568"
-                mydir = System.AppDomain.CurrentDomain.BaseDirectory & "Bitmaps Speedpacer 4568" & IO.Path.DirectorySeparatorChar
+                mydir = IO.Path.Combine(System.AppDomain.CurrentDomain.BaseDirectory, "Bitmaps Speedpacer 4568") & IO.Path.DirectorySeparatorChar
             Case "GR Matrix 4545"
-                mydir = System.AppDomain.CurrentDomain.BaseDirectory & "Bitmaps GR Matrix 4545" & IO.Path.DirectorySeparatorChar
+                mydir = IO.Path.Combine(System.AppDomain.CurrentDomain.BaseDirectory, "Bitmaps GR Matrix 4545") & IO.Path.DirectorySeparatorChar
             Case "GR33"
-                mydir = System.AppDomain.CurrentDomain.BaseDirectory & "Bitmaps GR33" & IO.Path.DirectorySeparatorChar
+                mydir = IO.Path.Combine(System.AppDomain.CurrentDomain.BaseDirectory, "Bitmaps GR33") & IO.Path.DirectorySeparatorChar
         End Select
 
     End Sub

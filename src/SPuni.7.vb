@@ -137,7 +137,7 @@ Partial Public Class SPuni
                 End If
                 ' All effects are offered, but the picture boxes only ever accept Copy in their
                 ' DragEnter handlers.
-                ListView1.DoDragDrop(ImageList1.Images.Item(i), System.Windows.Forms.DragDropEffects.All)
+                ListView1.DoDragDrop(New DataObject(DataFormats.Bitmap, ImageList1.Images.Item(i)), System.Windows.Forms.DragDropEffects.All)
             Catch ex As Exception
             End Try
         End If
