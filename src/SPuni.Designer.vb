@@ -52,7 +52,7 @@ Partial Class SPuni
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Einheit5lbl = New System.Windows.Forms.Label()
         Me.Einheit6lbl = New System.Windows.Forms.Label()
-        Me.SerialPort1 = New System.IO.Ports.SerialPort(Me.components)
+        Me.SerialPort1 = New Port(Me.components)
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog()
         Me.UploadSelPicButton = New System.Windows.Forms.Button()

@@ -44,7 +44,7 @@ Partial Public Class SPuni
     Friend WithEvents Zeit5ListBox As System.Windows.Forms.CheckedListBox
     Friend WithEvents Sommerzeit_CheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents Blinken_SL2_CheckBox As CheckBox
-    Friend WithEvents SerialPort1 As System.IO.Ports.SerialPort
+    Friend WithEvents SerialPort1 As Port
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
 
     Dim MatrixB() As Byte
