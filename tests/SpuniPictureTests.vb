@@ -136,12 +136,17 @@ Public Class SpuniPictureTests
         Dim target = Path.Combine(Dir, "dump.GRS")
         File.Delete(target)
         Ui.SaveAs = target
-        Ui.Run(Sub()
-                   Dim f = Open()
-                   f.DownloadButton.PerformClick()
-                   Assert.Empty(Ui.Messages)
-               End Sub)
-        Assert.Equal(records.Concat(Enumerable.Repeat(CByte(&H1A), 10)), File.ReadAllBytes(target))
-        Assert.Empty(sign.Records)
+        Try
+            Ui.Run(Sub()
+                       Dim f = Open()
+                       f.DownloadButton.PerformClick()
+                       Assert.Empty(Ui.Messages)
+                   End Sub)
+            Assert.Equal(records.Concat(Enumerable.Repeat(CByte(&H1A), 10)), File.ReadAllBytes(target))
+            Assert.Empty(sign.Records)
+        Finally
+            Ui.SaveAs = Nothing
+            File.Delete(target)
+        End Try
     End Sub
 End Class
