@@ -68,7 +68,7 @@
         Me.AnzdDatensätze = New System.Windows.Forms.Label()
         Me.dut2 = New System.Windows.Forms.Label()
         Me.dut1 = New System.Windows.Forms.Label()
-        Me.SerialPort1 = New System.IO.Ports.SerialPort(Me.components)
+        Me.SerialPort1 = New Port(Me.components)
         Me.DownloadButton = New System.Windows.Forms.Button()
         Me.Speicher_löschen = New System.Windows.Forms.CheckBox()
         Me.ReadSettingsButton = New System.Windows.Forms.Button()
@@ -535,7 +535,7 @@
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents SerialPort1 As System.IO.Ports.SerialPort
+    Friend WithEvents SerialPort1 As Port
     Friend WithEvents DownloadButton As System.Windows.Forms.Button
     Public WithEvents Speicher_löschen As System.Windows.Forms.CheckBox
     Friend WithEvents ReadSettingsButton As System.Windows.Forms.Button

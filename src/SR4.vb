@@ -604,12 +604,13 @@ Partial Public Class SR4
         ' End Line ist die Anzahl der RTEXTBOX Zeilen
         '
         PrevELine = CInt(RTextBox1.Lines.Length)
-        c = CInt(RTextBox1.TextLength) - 1
         For i = 0 To (PrevLines - 1)
             ' The last entry of Lines is the text after the final line break, so new lines are
             ' read backwards starting from PrevELine - 2.
             line = RTextBox1.Lines(PrevELine - i - 2)
-            c = c - (Len(line)) ' Carrige
+            ' The line's start is asked of the box: stepping back by line lengths missed the line
+            ' breaks (one character on Windows, CR LF under Mono).
+            c = RTextBox1.GetFirstCharIndexFromLine(PrevELine - i - 2)
             RTextBox1.SelectionStart = c
             RTextBox1.SelectionLength = Len(line)
             ' Only lines longer than 19 characters that end in "sec" count as measurements. A
@@ -1250,5 +1251,17 @@ Partial Public Class SR4
     End Sub
 
 #End Region 'Upload Settings
+
+    ''' <summary>
+    ''' Mono's SerialPort throws NotImplementedException when ReceivedBytesThreshold is set (and
+    ''' never raises DataReceived), so the value the code uses as its flag is kept here instead.
+    ''' </summary>
+    Friend Class Port
+        Inherits SerialPort
+        Public Shadows Property ReceivedBytesThreshold As Integer = 1
+        Public Sub New(container As System.ComponentModel.IContainer)
+            container.Add(Me)
+        End Sub
+    End Class
 
 End Class
