@@ -76,6 +76,7 @@ Public Class Sr4Tests
                End Sub)
         Assert.Equal(dump, File.ReadAllBytes(Ui.SaveAs))
         Assert.Empty(sign.Records)
+        File.Delete(Ui.SaveAs) : Ui.SaveAs = Nothing
     End Sub
 
     ''' <summary>Waits for count bytes on the port and runs the handler that Mono never raises.</summary>
