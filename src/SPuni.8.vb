@@ -553,16 +553,4 @@ Ausgang:
 
     End Sub
 
-    ''' <summary>
-    ''' Mono's SerialPort throws NotImplementedException when ReceivedBytesThreshold is set (and
-    ''' never raises DataReceived), so the value SendPic sets is kept here instead.
-    ''' </summary>
-    Friend Class Port
-        Inherits SerialPort
-        Public Shadows Property ReceivedBytesThreshold As Integer = 1
-        Public Sub New(container As System.ComponentModel.IContainer)
-            container.Add(Me)
-        End Sub
-    End Class
-
 End Class

@@ -1252,16 +1252,4 @@ Partial Public Class SR4
 
 #End Region 'Upload Settings
 
-    ''' <summary>
-    ''' Mono's SerialPort throws NotImplementedException when ReceivedBytesThreshold is set (and
-    ''' never raises DataReceived), so the value the code uses as its flag is kept here instead.
-    ''' </summary>
-    Friend Class Port
-        Inherits SerialPort
-        Public Shadows Property ReceivedBytesThreshold As Integer = 1
-        Public Sub New(container As System.ComponentModel.IContainer)
-            container.Add(Me)
-        End Sub
-    End Class
-
 End Class
