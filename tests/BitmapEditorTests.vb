@@ -3,14 +3,8 @@ Imports System.Reflection
 Public Class BitmapEditorTests
     ''' <summary>Opens SPuni for a Speedpacer 2390 (64 x 16) as the program does and its editor.</summary>
     Private Function Editor(Of T As Form)(language As String) As T
-        Dim f = Forms.SelectDevice
-        f.Show()
-        f.Autodetect.Checked = True
-        f.ComNrBox.Text = "COM8"
-        f.OK_Button.PerformClick()
+        Ui.Detect()
         GlobalVariables.Sprache = language
-        ' The test host's BaseDirectory lacks the trailing separator the program's has.
-        mydir = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Bitmaps Speedpacer 2390") & Path.DirectorySeparatorChar
         Forms.SPuni.BitmapEditor.PerformClick()
         Return Application.OpenForms.OfType(Of T).Single
     End Function

@@ -5,12 +5,7 @@ Public Class GrTests
     Private ReadOnly Saved As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "test.GRS")
 
     Private Function Detect() As Form
-        Dim f = Forms.SelectDevice
-        f.Show()
-        f.Autodetect.Checked = True
-        f.ComNrBox.Text = "COM8"
-        f.OK_Button.PerformClick()
-        Return Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(w) w.Visible And w IsNot f)
+        Return Ui.Detect()
     End Function
 
     ''' <summary>The sign's clock was set from the PC clock, the file holds the dump, memory is empty.</summary>

@@ -6,11 +6,7 @@ Public Class SpuniPictureTests
     Private Shared ReadOnly Dir As String = AppDomain.CurrentDomain.BaseDirectory
 
     Private Shared Function Open() As SPuni
-        Dim f = Forms.SelectDevice
-        f.Show()
-        f.Autodetect.Checked = True
-        f.ComNrBox.Text = "COM8"
-        f.OK_Button.PerformClick()
+        Ui.Detect()
         Return Forms.SPuni
     End Function
 

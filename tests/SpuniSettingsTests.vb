@@ -4,11 +4,7 @@ Public Class SpuniSettingsTests
 
     ''' <summary>Opens SPuni by autodetect through SelectDevice, as a user would.</summary>
     Private Function Open() As SPuni
-        Dim s = Forms.SelectDevice
-        s.Show()
-        s.Autodetect.Checked = True
-        s.ComNrBox.Text = "COM8"
-        s.OK_Button.PerformClick()
+        Ui.Detect()
         Assert.True(Forms.SPuni.Visible)
         Return Forms.SPuni
     End Function

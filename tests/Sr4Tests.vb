@@ -3,11 +3,7 @@ Imports System.Reflection
 Public Class Sr4Tests
     ''' <summary>Opens the SR4 window as a user does: autodetect in SelectDevice.</summary>
     Private Function Open() As SR4
-        Dim f = Forms.SelectDevice
-        f.Show()
-        f.Autodetect.Checked = True
-        f.ComNrBox.Text = "COM8"
-        f.OK_Button.PerformClick()
+        Ui.Detect()
         Return Forms.SR4
     End Function
 

@@ -97,6 +97,16 @@ Friend Module Ui
         End If
     End Sub
 
+    ''' <summary>Autodetect in SelectDevice on port, as a user does; returns the window it opened.</summary>
+    Public Function Detect(Optional port As String = "COM8") As Form
+        Dim f = Forms.SelectDevice
+        f.Show()
+        f.Autodetect.Checked = True
+        f.ComNrBox.Text = port
+        f.OK_Button.PerformClick()
+        Return Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(w) w.Visible And w IsNot f)
+    End Function
+
     ''' <summary>
     ''' Puts a new stand-in sign on the line: socat links a pty pair as port (beside the tests,
     ''' where Mono opens a relative port name) and port.sign, whose end the sign serves; with
