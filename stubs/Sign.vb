@@ -41,7 +41,7 @@ Public Class Sign
         ClockBase = value : ClockSet = DateTime.Now
     End Sub
 
-    ''' <summary>Zones and WT masks: GR33 always, other models from firmware 6.198 (read as 6.2).</summary>
+    ''' <summary>Zones and WT masks: GR33 always, other models from 6.198, of which the program reads 3 characters.</summary>
     Public ReadOnly Property V62 As Boolean
         Get
             Return Typ = 132 Or Typ = 134 Or Typ = 166 Or Val(Left(Version, 3)) >= 6.198
