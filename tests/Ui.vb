@@ -110,16 +110,15 @@ Friend Module Ui
     ''' <summary>
     ''' Puts a new stand-in sign on the line: socat links a pty pair as port (beside the tests,
     ''' where Mono opens a relative port name) and port.sign, whose end the sign serves; with
-    ''' no model the line stays silent.
+    ''' no model the line stays silent. socat ends itself after two idle minutes.
     ''' </summary>
     Public Function Connect(port As String, model As String, Optional version As String = "1.00", Optional typ As Integer = 0) As Sign
         If Line IsNot Nothing AndAlso Not Line.HasExited Then Line.Kill() : Line.WaitForExit()
-        If Line Is Nothing Then AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not Line.HasExited Then Line.Kill()
         Dim dir = AppDomain.CurrentDomain.BaseDirectory
         For Each name In {port, port & ".sign"}
             File.Delete(Path.Combine(dir, name))
         Next
-        Line = Process.Start(New ProcessStartInfo("socat", $"pty,rawer,echo=0,link={port} pty,rawer,echo=0,link={port}.sign") With {.WorkingDirectory = dir, .UseShellExecute = False})
+        Line = Process.Start(New ProcessStartInfo("socat", $"-T 120 pty,rawer,echo=0,link={port} pty,rawer,echo=0,link={port}.sign") With {.WorkingDirectory = dir, .UseShellExecute = False})
         Dim waited = 0
         While Not File.Exists(Path.Combine(dir, port & ".sign")) And waited < 100
             Thread.Sleep(50) : waited += 1
