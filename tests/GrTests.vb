@@ -49,12 +49,7 @@ Public Class GrTests
     Public Sub GrS_ByHand_BadThresholdSendsNothing()
         Dim sign = Ui.Connect("COM8", "GRM", "3.5", 6)
         Ui.Run(Sub()
-                   Dim s = Forms.SelectDevice
-                   s.Show()
-                   s.Autodetect.Checked = False
-                   s.ComNrBox.Text = "COM7"
-                   s.GR_S_Rbutton.Checked = True
-                   s.OK_Button.PerformClick()
+                   Ui.Choose(Function(s) s.GR_S_Rbutton, "COM7")
                    Dim f = Forms.GR_S
                    f.ComNrBox.Text = "COM8"
                    f.SU.Text = "5" : f.SO.Text = "x"
@@ -107,12 +102,7 @@ Public Class GrTests
                                          End Sub)
         late.IsBackground = True : late.Start()
         Ui.Run(Sub()
-                   Dim s = Forms.SelectDevice
-                   s.Show()
-                   s.Autodetect.Checked = False
-                   s.ComNrBox.Text = "COM8"
-                   s.GR_FC_Rbutton.Checked = True
-                   s.OK_Button.PerformClick()
+                   Ui.Choose(Function(s) s.GR_FC_Rbutton, "COM8")
                    Dim f = Forms.GR_FC
                    f.DUE_überspringen.Checked = True : f.Speicher_löschen.Checked = False
                    f.StartButton.PerformClick()

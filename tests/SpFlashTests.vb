@@ -1,13 +1,7 @@
 Public Class SpFlashTests
     ''' <summary>Opens SP_Flash by hand from SelectDevice, in Italian, on COM8.</summary>
     Private Function Open() As SP_Flash
-        Dim s = Forms.SelectDevice
-        s.Show()
-        s.Autodetect.Checked = False
-        GlobalVariables.Sprache = "IT" : s.IT.Checked = True
-        s.ComNrBox.Text = "COM8"
-        s.SP_Flash_Rbutton.Checked = True
-        s.OK_Button.PerformClick()
+        Ui.Choose(Function(s) s.SP_Flash_Rbutton, "COM8", "IT")
         Assert.True(Forms.SP_Flash.Visible)
         Return Forms.SP_Flash
     End Function

@@ -107,6 +107,17 @@ Friend Module Ui
         Return Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(w) w.Visible And w IsNot f)
     End Function
 
+    ''' <summary>Chooses a device by hand in SelectDevice on port, as a user does, in language if given.</summary>
+    Public Sub Choose(pick As Func(Of SelectDevice, RadioButton), port As String, Optional language As String = Nothing)
+        Dim f = Forms.SelectDevice
+        f.Show()
+        f.Autodetect.Checked = False
+        If language IsNot Nothing Then GlobalVariables.Sprache = language
+        f.ComNrBox.Text = port
+        pick(f).Checked = True
+        f.OK_Button.PerformClick()
+    End Sub
+
     ''' <summary>
     ''' Puts a new stand-in sign on the line: socat links a pty pair as port (beside the tests,
     ''' where Mono opens a relative port name) and port.sign, whose end the sign serves; with
