@@ -652,10 +652,13 @@ Partial Public Class SR4
             End If
         Next i
 
-        ' Removes the first line and its line break until at most 100 lines remain.
+        ' Removes the first line and its line break until at most 100 lines remain. The line's
+        ' end is asked of the box, as above; the old selection is dropped first, since Mono's box
+        ' otherwise selects nothing after the first removal.
         Do Until RTextBox1.Lines.Length <= 100
+            RTextBox1.SelectionLength = 0
             RTextBox1.SelectionStart = 0
-            RTextBox1.SelectionLength = Len(RTextBox1.Lines(0)) + 1
+            RTextBox1.SelectionLength = RTextBox1.GetFirstCharIndexFromLine(1)
             RTextBox1.SelectedText = ""
         Loop
 

@@ -2,6 +2,9 @@
 ' serial commands as listed in shared/device-protocol.md and keeps its own state: a running
 ' clock, the settings, the time zones, the colours, the measured records and the uploaded
 ' pictures. Nothing it returns is canned: every reply comes from what it was sent or holds.
+' Like the device it has two modes: `n` enters command mode; `m` or 60 s without a byte from the
+' program leaves it. Only in measuring mode does it count vehicles, and the SR4 then also writes
+' one measurement line per vehicle.
 ' Run: mono Sign.exe <pty> SR4 | GRM <version> <type code>
 Imports System.IO
 Imports System.Text
@@ -19,6 +22,8 @@ Public Class Sign
     Private ClockBase As DateTime = DateTime.Now
     Private ClockSet As DateTime = DateTime.Now
     Private LineIn, LineOut As Stream
+    Private Command As Boolean
+    Private LastByte As DateTime
 
     Public Sub New(model As String, Optional version As String = "1.00", Optional typ As Integer = 0)
         Me.Model = model : Me.Version = version : Me.Typ = typ
@@ -61,12 +66,28 @@ Public Class Sign
         End Get
     End Property
 
-    ''' <summary>Counts a passing vehicle: day, hour, minute, speed and direction, 5 bytes.</summary>
-    Public Sub Measure(speed As Integer, Optional direction As Integer = 1)
+    ''' <summary>Measuring mode: never in command mode, or 60 s since the program's last byte.</summary>
+    Public ReadOnly Property Measuring As Boolean
+        Get
+            Return Not Command OrElse (DateTime.Now - LastByte).TotalSeconds >= 60
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' In measuring mode, counts a passing vehicle: day, hour, minute, speed and direction, 5
+    ''' bytes. The SR4 also writes its measurement line, "-" first for direction 2: speed, length
+    ''' and the time the vehicle took to pass.
+    ''' </summary>
+    Public Sub Measure(speed As Integer, Optional direction As Integer = 1, Optional length As Double = 4.5)
+        If Not Measuring Then Return
         SyncLock Records
             Dim c = Clock
             Records.AddRange({CByte(c.Day), CByte(c.Hour), CByte(c.Minute), CByte(speed), CByte(direction)})
         End SyncLock
+        If Model = "SR4" AndAlso LineOut IsNot Nothing Then
+            Dim inv = Globalization.CultureInfo.InvariantCulture
+            Send(If(direction = 2, "-", "") & speed.ToString("000") & "km/h " & length.ToString("0.0", inv) & "m " & (length * 3.6 / speed).ToString("0.00", inv) & "sec" & vbCrLf)
+        End If
     End Sub
 
     ''' <summary>The settings text that v,e returns, built from what the sign holds.</summary>
@@ -99,8 +120,10 @@ Public Class Sign
 
     ''' <summary>Puts bytes on the line from the sign's side, in one write.</summary>
     Public Sub Send(data As Byte())
-        LineOut.Write(data, 0, data.Length)
-        LineOut.Flush()
+        SyncLock LineOut
+            LineOut.Write(data, 0, data.Length)
+            LineOut.Flush()
+        End SyncLock
     End Sub
 
     Public Sub Send(text As String)
@@ -110,6 +133,8 @@ Public Class Sign
     Private Function GetByte() As Integer
         Dim b = LineIn.ReadByte()
         If b < 0 Then Throw New EndOfStreamException
+        Command = Not Measuring
+        LastByte = DateTime.Now
         Return b
     End Function
 
@@ -135,8 +160,8 @@ Public Class Sign
         Select Case c
             Case "v"c
                 If Take(1) = "o" Then Send("VO= 12.6V" & vbCrLf) Else Send(SettingsText())
-            Case "n"c : Send("N OK" & vbCrLf)
-            Case "m"c : Send("M OK" & vbCrLf)
+            Case "n"c : Command = True : Send("N OK" & vbCrLf)
+            Case "m"c : Command = False : Send("M OK" & vbCrLf)
             Case "a"c : Send("HEX" & (Records.Count \ 5 + If(Model = "SR4", 5, 0)).ToString("X6") & vbCrLf)
             Case ChrW(&H15)
                 Dim dump As New List(Of Byte)
@@ -247,13 +272,13 @@ Public Class Sign
         Pictures(CInt(number)) = data
     End Sub
 
-    ''' <summary>Serves one line until it closes, counting a vehicle every few seconds.</summary>
+    ''' <summary>Serves one line until it closes, a vehicle passing every few seconds.</summary>
     Public Shared Sub Main(args As String())
         Dim sign As New Sign(args(1), If(args.Length > 2, args(2), "1.00"), If(args.Length > 3, CInt(args(3)), 0))
         sign.Attach(args(0))
         Dim traffic As New Random
         Do
-            sign.Measure(traffic.Next(20, 80))
+            sign.Measure(traffic.Next(20, 80), traffic.Next(1, 3), traffic.Next(30, 120) / 10)
             Thread.Sleep(5000)
         Loop
     End Sub

@@ -75,10 +75,18 @@ Public Class Sr4Tests
         File.Delete(Ui.SaveAs) : Ui.SaveAs = Nothing
     End Sub
 
-    ''' <summary>Waits for count bytes on the port and runs the handler that Mono never raises.</summary>
-    Private Sub Receive(w As SR4, count As Integer)
-        While w.SerialPort1.BytesToRead < count : Threading.Thread.Sleep(10) : End While
-        GetType(SR4).GetMethod("SerialPort1_DataReceived", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(w, {Nothing, Nothing})
+    ''' <summary>Types key into the terminal box, as a user does.</summary>
+    Private Sub Type(w As SR4, key As Char)
+        Dim e As New KeyPressEventArgs(key)
+        GetType(SR4).GetMethod("RTextBox1_KeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(w, {w.RTextBox1, e})
+        Assert.True(e.Handled)
+    End Sub
+
+    ''' <summary>Lets the program's UI run until the terminal box shows text ending in last.</summary>
+    Private Sub Shows(t As RichTextBox, last As String)
+        Dim until = Now.AddSeconds(10)
+        While Not t.Text.EndsWith(last) And Now < until : Application.DoEvents() : End While
+        Assert.EndsWith(last, t.Text)
     End Sub
 
     <Fact>
@@ -87,28 +95,30 @@ Public Class Sr4Tests
         Ui.Run(Sub()
                    Dim w = Open()
                    Dim t = w.RTextBox1
-                   Dim key As New KeyPressEventArgs("n"c)
-                   GetType(SR4).GetMethod("RTextBox1_KeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(w, {t, key})
-                   Assert.True(key.Handled)
-                   Receive(w, 6)
-                   Assert.Equal("N OK" & vbCrLf, t.Text)
-                   Dim kmh = "045km/h 2.5m 0.30sec" & vbCrLf & "-031km/h 1.0m 0.20sec" & vbCrLf & "Messung" & vbCrLf
-                   sign.Send(kmh)
-                   Receive(w, kmh.Length)
+                   Type(w, "n"c)
+                   Shows(t, "N OK" & vbCrLf)
+                   sign.Measure(50)
+                   Type(w, "m"c)
+                   Shows(t, "M OK" & vbCrLf)
+                   sign.Measure(45, 1, 2.5) : sign.Measure(31, 2, 1)
+                   Shows(t, "-031km/h 1.0m 0.12sec" & vbCrLf)
+                   Assert.Equal({"N OK", "M OK", "045km/h 2.5m 0.20sec"}, t.Lines.Take(3))
                    t.Select(t.Find("045"), 1)
                    Assert.Equal(Color.Green, t.SelectionColor)
-                   t.Select(t.Find("Mess"), 1)
+                   t.Select(t.Find("M OK"), 1)
                    Assert.Equal(Color.Blue, t.SelectionColor)
                    t.Select(t.Find("-031"), 1)
                    Assert.Equal(Color.Red, t.SelectionColor)
                    Assert.Equal(HorizontalAlignment.Right, t.SelectionAlignment)
                    GlobalVariables.Einheiten = "MPH"
-                   Dim metres = "045mph  2.5m 0.30sec" & vbCrLf & "-031mph  1.0m 0.20sec" & vbCrLf
-                   sign.Send(metres)
-                   Receive(w, metres.Length)
+                   sign.Send("045mph  2.5m 0.30sec" & vbCrLf & "-031mph  1.0m 0.20sec" & vbCrLf)
+                   Shows(t, "0.20sec" & vbCrLf)
                    GlobalVariables.Einheiten = "km/h"
                    Assert.Equal({"045mph 98in 0.30sec", "-031mph 39in 0.20sec", ""}, t.Lines.Skip(4))
                    Assert.Equal("4", w.AnzdDatensätze.Text)
+                   sign.Send(String.Concat(Enumerable.Range(1, 120).Select(Function(n) "Zeile " & n & vbCrLf)))
+                   Shows(t, "Zeile 120" & vbCrLf)
+                   Assert.Equal(100, t.Lines.Length)
                End Sub)
     End Sub
 End Class
