@@ -56,10 +56,11 @@ Public Class BitmapEditorD
     End Sub
 
     Private Sub b_farbe_Click(sender As Object, e As EventArgs) Handles b_farbe.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+            Exit Sub
+        End If
 
-        ' If the dialog is cancelled, ColorDialog1.Color keeps its previous value, and that value
-        ' is applied.
+        ' If the dialog is cancelled, the line keeps its current colour.
         mygenerator.generateNewBMP()
         zeilen(c_selected.SelectedIndex).color = ColorDialog1.Color
 

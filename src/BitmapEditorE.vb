@@ -50,7 +50,9 @@ Public Class BitmapEditorE
     End Sub
 
     Private Sub b_farbe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles b_farbe.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+            Exit Sub
+        End If
         mygenerator.generateNewBMP()
         zeilen(c_selected.SelectedIndex).color = ColorDialog1.Color
         p_farbe.BackColor = ColorDialog1.Color
