@@ -13,6 +13,8 @@ Public Class generateBMP
         End Get
         Set(ByVal value As Integer)
             P_zoom = value
+            newShowGraphics.Dispose()
+            bmpShow = New Bitmap(bmpPicture.Size.Width * P_zoom, bmpPicture.Size.Height * P_zoom)
             ' This rebuilds the graphics so the new scale takes effect, then clears both images.
             newShowGraphics = Graphics.FromImage(bmpShow)
             newShowGraphics.TextRenderingHint = System.Drawing.Text.TextRenderingHint.SingleBitPerPixel
@@ -85,6 +87,7 @@ Public Class generateBMP
     ''' images cleared.
     ''' </summary>
     Public Sub setDefaults()
+        newShowGraphics.Dispose()
         newShowGraphics = Graphics.FromImage(bmpShow)
         newShowGraphics.TextRenderingHint = System.Drawing.Text.TextRenderingHint.SingleBitPerPixel
         newShowGraphics.InterpolationMode = Drawing2D.InterpolationMode.NearestNeighbor
@@ -138,20 +141,21 @@ Public Class generateBMP
     ''' spalte 3 and x 10 fill columns 16 and 17.
     ''' </summary>
     Private Sub printLetter(ByVal path As String, ByVal x As Integer, ByVal y As Integer, ByVal color As Color, ByVal faktor As Integer)
-        Dim letter As Bitmap = CType(Image.FromFile(path), Bitmap)
-        Dim i, z As Integer
-        For zeile As Integer = 0 To 6 Step 1
-            For spalte As Integer = 0 To 4 Step 1
-                Dim point As Color = letter.GetPixel(spalte, zeile)
-                If point.R > 128 And letter.GetPixel(spalte, zeile).G > 128 And letter.GetPixel(spalte, zeile).B > 128 Then
-                    For i = 0 To faktor - 1
-                        For z = 0 To faktor - 1
-                            bmpPicture.SetPixel((spalte * faktor + x) + i, zeile * faktor + y + z, color)
+        Using letter As Bitmap = CType(Image.FromFile(path), Bitmap)
+            Dim i, z As Integer
+            For zeile As Integer = 0 To 6 Step 1
+                For spalte As Integer = 0 To 4 Step 1
+                    Dim point As Color = letter.GetPixel(spalte, zeile)
+                    If point.R > 128 And letter.GetPixel(spalte, zeile).G > 128 And letter.GetPixel(spalte, zeile).B > 128 Then
+                        For i = 0 To faktor - 1
+                            For z = 0 To faktor - 1
+                                bmpPicture.SetPixel((spalte * faktor + x) + i, zeile * faktor + y + z, color)
+                            Next
                         Next
-                    Next
-                End If
-            Next spalte
-        Next zeile
+                    End If
+                Next spalte
+            Next zeile
+        End Using
     End Sub
 End Class
 ''' <summary>
