@@ -113,9 +113,10 @@ Partial Public Class GR_FC
         Dim MemFin As Boolean
 
         On Error GoTo Schwellen_error
-        ' Both speed thresholds must lie between 0 and 200 km/h. Non-numeric text makes CDec raise
-        ' an error, which lands on Schwellen_error inside this block and shows the same warning.
-        If CDec(SU.Text) < 0 Or CDec(SU.Text) > 200 Or CDec(SO.Text) < 0 Or CDec(SO.Text) > 200 Then
+        ' Both speed thresholds must lie between 0 and 200 km/h, and both limits between 0 and 999.
+        ' Non-numeric text makes CDec raise an error, which lands on Schwellen_error inside this
+        ' block and shows the same warning.
+        If CDec(SU.Text) < 0 Or CDec(SU.Text) > 200 Or CDec(SO.Text) < 0 Or CDec(SO.Text) > 200 Or CDec(SL1.Text) < 0 Or CDec(SL1.Text) > 999 Or CDec(SL2.Text) < 0 Or CDec(SL2.Text) > 999 Then
 Schwellen_error:
             System.Windows.Forms.MessageBox.Show(GRFCtxtSchwellen1, GRFCtxtSchwellen2, Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Warning)
             GoTo error_this
@@ -228,7 +229,7 @@ start_comm_OK:
                     CommonDialog1.FileName = GRFCtxtneu
                     CommonDialog1.Filter = GRFCtxtDateien
                     If CommonDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                        If CommonDialog1.CheckFileExists = True Then
+                        If System.IO.File.Exists(CommonDialog1.FileName) Then
                             Dim Taste As System.Windows.Forms.DialogResult
                             Taste = System.Windows.Forms.MessageBox.Show(GRFCtxtersetzen1 & CommonDialog1.FileName & GRFCtxtersetzen2, "Garlavo GRS", Windows.Forms.MessageBoxButtons.YesNoCancel, Windows.Forms.MessageBoxIcon.Exclamation)
                             ' Yes keeps the chosen file, No jumps back to Anfang_DUE and reopens
@@ -331,8 +332,16 @@ start_comm_OK:
                         ' The file is closed and copied whether the loop ended on the end marker
                         ' or on the idle timeout; the timeout check below comes after the copy.
                         FileClose(FN)
+                        On Error Resume Next
                         FileCopy(TransferFile, CommonDialog1.FileName)
+                        If Err.Number <> 0 Then
+                            System.Windows.Forms.MessageBox.Show(Err.Description & vbCrLf & TransferFile, "Garlavo SRA", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                            GoTo error_this
+                        End If
+                        On Error GoTo SerialPort_error
                         Kill(TransferFile)
+                    Else
+                        FileClose(FN)
                     End If
 
                     ' A timer that is still running means the end marker was seen. A stopped timer

@@ -97,6 +97,11 @@ Public Class GR_S
         If (CDec(SU.Text) < 0) Or (CDec(SU.Text) > 200) Or (CDec(SO.Text) < 0) Or (CDec(SO.Text) > 200) Then
             GoTo inputcheck
         End If
+        If SL2.Visible Then
+            If (CDec(SL2.Text) < 0) Or (CDec(SL2.Text) > 999) Then
+                GoTo inputcheck
+            End If
+        End If
         GoTo inputchecked
 inputcheck:
         MessageBox.Show(GRStxtSchwellen1, GRStxtSchwellen2, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -206,7 +211,7 @@ serialOK:
                 CommonDialog1.FileName = GRStxtneu
                 CommonDialog1.Filter = GRStxtDateien
                 If (CommonDialog1.ShowDialog = System.Windows.Forms.DialogResult.OK) Then
-                    If CommonDialog1.CheckFileExists Then
+                    If File.Exists(CommonDialog1.FileName) Then
                         dr = MessageBox.Show(GRStxtersetzen1 & CommonDialog1.FileName & GRStxtersetzen2, "Garlavo GRS", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation)
                         If dr = System.Windows.Forms.DialogResult.Cancel Then
                             GoTo Schluss
@@ -299,8 +304,16 @@ datasaveok:
 
                 'close and save data
                 FileClose(value)
+                On Error Resume Next
                 FileCopy(fname, CommonDialog1.FileName)
+                If Err.Number <> 0 Then
+                    MessageBox.Show(Err.Description & vbCrLf & fname, "Garlavo SRA", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    GoTo Schluss
+                End If
+                On Error GoTo downloaderror2
                 Kill(fname)
+            Else
+                FileClose(value)
             End If
 
             ' A timeout here means either no data arrived or the transfer ended by silence instead

@@ -249,7 +249,7 @@ BT_Aufbaubeginn:
 
                     If CommonDialog1.ShowDialog() = DialogResult.OK Then
 
-                        If CommonDialog1.CheckFileExists = True Then
+                        If File.Exists(CommonDialog1.FileName) Then
                             ' Meldung senden durch erneuten Speichervorgang 
                             ' selben Dateiname würde wiedrüberschrieben
                             down = MessageBox.Show(SPFlashtxtersetzen1 & CommonDialog1.FileName & SPFlashtxtersetzen2, _
@@ -380,8 +380,16 @@ Ordnexist:
 
                     ' The file must be closed before FileCopy and Kill can use it.
                     FileClose(tfOLD)
+                    On Error Resume Next
                     FileCopy(Dateiname, CommonDialog1.filename)
+                    If Err.Number <> 0 Then
+                        MessageBox.Show(Err.Description & vbCrLf & Dateiname, "Garlavo SRA", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+                        GoTo ENDE
+                    End If
+                    On Error GoTo PROGRAMM_Ausnahme
                     Kill(Dateiname)
+                Else
+                    FileClose(dateinummer)
                 End If
                 ' The end marker exits with Timer1 still running. Timer1 being off here therefore
                 ' means the transfer ended by timeout, or no first byte arrived.

@@ -204,7 +204,7 @@ Partial Public Class SR4
                     ' Dialog wurde nicht OK bestätigt
                     '
                     Exit Try
-                ElseIf SaveFileDialog1.CheckFileExists Then
+                ElseIf File.Exists(SaveFileDialog1.FileName) Then
                     '   Datei ist vorhanden
                     '
                     Select Case MessageBox.Show(SR4txtersetzen1 & SaveFileDialog1.FileName & SR4txtersetzen2, _
@@ -335,6 +335,8 @@ Partial Public Class SR4
 
                 FileCopy(p, SaveFileDialog1.FileName)
                 FileSystem.Kill(p)
+            Else
+                FileClose(h)
             End If
  
             ' A stopped Timer1 here means the device went silent or never answered; the memory is

@@ -25,7 +25,11 @@ Public Class GrTests
         File.Delete(Saved) : Ui.SaveAs = Saved
         Ui.Run(Sub()
                    Dim f = Assert.IsType(Of GR_S)(Detect())
-                   f.SU.Text = "30" : f.SO.Text = "150" : f.SL2.Text = "77" : f.SH100.Checked = True
+                   f.SU.Text = "30" : f.SO.Text = "150" : f.SL2.Text = "1000" : f.SH100.Checked = True
+                   f.StartButton.PerformClick()
+                   Assert.Equal(GRStxtSchwellen2 & ": " & GRStxtSchwellen1, Ui.Messages.Single)
+                   Assert.Equal("020", sign.Settings("SU"))
+                   Ui.Messages.Clear() : f.SL2.Text = "77"
                    f.StartButton.PerformClick()
                    Assert.Equal("2", f.AnzdDatensätze.Text)
                    Assert.Equal(100, f.DUEProgressBar.Value)
