@@ -381,13 +381,13 @@ Module SPFlash_Sprachmodul
                 SPFlashtxtDateien = "Traffic Data Files (*.GRS)|*.GRS|All Files (*.*)|*.*"
 
                 SPFlashtxtZeit1 = "Speedpacer Flash time settings"
-                SPFlashtxtZeit2 = "No reaction at setting date!"
-                SPFlashtxtZeit3 = "Wrong answer from Radar-device at setting date!"
-                SPFlashtxtZeit4 = "Error at setting date!"
+                SPFlashtxtZeit2 = "No reaction at setting time!"
+                SPFlashtxtZeit3 = "Wrong answer from Radar-device at setting time!"
+                SPFlashtxtZeit4 = "Error at setting time!"
 
                 SPFlashtxtDatum1 = "Speedpacer Flash Date settings"
-                SPFlashtxtDatum2 = "No reaction at setting time!"
-                SPFlashtxtDatum3 = "Wrong answer from Radar-device at setting time!"
+                SPFlashtxtDatum2 = "No reaction at setting date!"
+                SPFlashtxtDatum3 = "Wrong answer from Radar-device at setting date!"
                 SPFlashtxtDatum4 = "Error at setting date!"
 
                 SPFlashtxtSU1 = "Speedpacer Flash settings"
@@ -568,7 +568,7 @@ Module SPFlash_Sprachmodul
                 SPFlashtxtSU4 = "Fel vid inställning av undre hastighetsgräns!"
 
                 SPFlashtxtSO1 = "Speedpacer Flash inställningar"
-                SPFlashtxtSO2 = "Fel svar från Radarenheten vid övre hastighetsgräns!"
+                SPFlashtxtSO2 = "Ingen reaktion vid inställning av övre hastighetsgräns!"
                 SPFlashtxtSO3 = "Fel svar från Radarenheten vid övre hastighetsgräns!"
                 SPFlashtxtSO4 = "Fel vid inställning av övre hastighetsgräns!"
 
@@ -726,12 +726,12 @@ Module SPFlash_Sprachmodul
 
                 SPFlashtxtZeit1 = "Ajustes de hora en BT Comm"
                 SPFlashtxtZeit2 = "No hay respuesta al ajuste de hora"
-                SPFlashtxtZeit3 = "Respuesta erronea al ajuste de fecha"
-                SPFlashtxtZeit4 = "Error al ajuste de fecha."
+                SPFlashtxtZeit3 = "Respuesta erronea al ajuste de hora"
+                SPFlashtxtZeit4 = "Error al ajuste de hora."
 
                 SPFlashtxtDatum1 = "BT Comm Ajustes de fecha"
-                SPFlashtxtDatum2 = "No hay respuesta al ajuste de hora"
-                SPFlashtxtDatum3 = "Respuesta erronea al ajuste de hora"
+                SPFlashtxtDatum2 = "No hay respuesta al ajuste de fecha"
+                SPFlashtxtDatum3 = "Respuesta erronea al ajuste de fecha"
                 SPFlashtxtDatum4 = "Error al ajuste de fecha."
 
                 SPFlashtxtSU1 = "Ajustes BT Comm"
