@@ -573,9 +573,9 @@ Partial Public Class SPuni
         APos = APos + 1
         ZePos = ZePos + 1
 
-        AusgabeB(APos) = MatrixB(CInt((ZePos - 1) * Spalten * 3 + (SpPos - 1) * 3 + 1))
-        APos = APos + 1
         AusgabeB(APos) = MatrixB(CInt((ZePos - 1) * Spalten * 3 + (SpPos - 1) * 3 + 2))
+        APos = APos + 1
+        AusgabeB(APos) = MatrixB(CInt((ZePos - 1) * Spalten * 3 + (SpPos - 1) * 3 + 1))
         APos = APos + 1
         ZePos = ZePos + 1
 
@@ -591,9 +591,9 @@ Partial Public Class SPuni
         APos = APos + 1
         ZePos = ZePos - 1
 
-        AusgabeB(APos) = MatrixB(CInt((ZePos - 1) * Spalten * 3 + (SpPos - 1) * 3 + 1))
-        APos = APos + 1
         AusgabeB(APos) = MatrixB(CInt((ZePos - 1) * Spalten * 3 + (SpPos - 1) * 3 + 2))
+        APos = APos + 1
+        AusgabeB(APos) = MatrixB(CInt((ZePos - 1) * Spalten * 3 + (SpPos - 1) * 3 + 1))
         APos = APos + 1
         ZePos = ZePos - 1
     End Sub
