@@ -236,9 +236,8 @@ Partial Public Class SPuni
         Progress.Show()
         Progress.Refresh()
 
-        ' This loop runs to the end of the list whatever NumRpm is, so NumRpm only sets the
-        ' displayed total.
-        For Index = erster To ListView1.Items.Count - 1
+        ' This loop runs over the NumRpm entries counted from erster on.
+        For Index = erster To erster + NumRpm - 1
             Filename = ListView1.Items(Index).Text
 
             If Filename.Length < 3 Then
