@@ -640,7 +640,9 @@ Partial Class SPuni
             ' mydir is joined to the number with no separator, so it has to end with one
             ' already.
             If System.IO.File.Exists(mydir & mycount & ".bmp") Then
-                ImageList1.Images.Add(New System.Drawing.Bitmap(mydir & mycount & ".bmp"))
+                Using fileBitmap As New System.Drawing.Bitmap(mydir & mycount & ".bmp")
+                    ImageList1.Images.Add(New System.Drawing.Bitmap(fileBitmap))
+                End Using
                 ' The row text is the file number and the image index is the count of files
                 ' loaded so far. The two differ as soon as a number is missing: with files 0,
                 ' 3 and 17 the rows read "0", "3" and "17" at indices 0, 1 and 2.
