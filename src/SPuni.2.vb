@@ -59,7 +59,7 @@ Partial Public Class SPuni
 
             Loop Until SerialPort1.BytesToRead >= 6 Or Zaehler >= 2
 
-            If Zaehler = 2 Then
+            If SerialPort1.BytesToRead < 6 Then
                 MessageBox.Show(SPuni_Sprachmodul.SPunitxtVerbindungsaufbau2, SPuni_Sprachmodul.SPunitxtVerbindungsaufbau1, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 GoTo ende
             End If
