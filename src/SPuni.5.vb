@@ -88,14 +88,19 @@ Partial Public Class SPuni
             ' The path is built by plain concatenation, so mydir (set by get_mydir) must end with
             ' a path separator.
             If IO.File.Exists(mydir & i & ".bmp") Then
-                ImageList1.Images.Add(New Bitmap(mydir & i & ".bmp"))
+                Err.Clear()
+                Using fileBitmap As New Bitmap(mydir & i & ".bmp")
+                    ImageList1.Images.Add(New Bitmap(fileBitmap))
+                End Using
+                If Err.Number = 0 Then
 
-                ' The image index ii counts only the files found, so it differs from the file
-                ' number when numbers are missing. Example: files 0.bmp, 2.bmp and 5.bmp give
-                ' items "0", "2" and "5" with images 0, 1 and 2.
-                ListView1.Items.Add(CStr(i), ii)
+                    ' The image index ii counts only the files found, so it differs from the file
+                    ' number when numbers are missing. Example: files 0.bmp, 2.bmp and 5.bmp give
+                    ' items "0", "2" and "5" with images 0, 1 and 2.
+                    ListView1.Items.Add(CStr(i), ii)
 
-                ii += 1
+                    ii += 1
+                End If
             End If
 
         Next i
