@@ -288,9 +288,9 @@ Partial Public Class SPuni
 
         ' The fills come before the lines, so the gray areas never cover the grid lines drawn
         ' afterwards.
-        g.FillRectangle(New SolidBrush(Color.Coral), rect)
-        g.FillRectangle(New SolidBrush(Color.LightGray), rect2)
-        g.FillRectangle(New SolidBrush(Color.LightGray), rect3)
+        g.FillRectangle(Brushes.Coral, rect)
+        g.FillRectangle(Brushes.LightGray, rect2)
+        g.FillRectangle(Brushes.LightGray, rect3)
         g.DrawRectangle(Pens.Black, rect)
 
 
@@ -298,20 +298,20 @@ Partial Public Class SPuni
             ' The gray runs on into the next column only while the next period is disabled. It
             ' stops at the first enabled one.
             If Zeit1DisplayAUS.Checked = True Then
-                g.FillRectangle(New SolidBrush(Color.LightGray), rect22)
+                g.FillRectangle(Brushes.LightGray, rect22)
                 If Zeit2CheckBox.Checked = False Then
-                    g.FillRectangle(New SolidBrush(Color.LightGray), rect23)
+                    g.FillRectangle(Brushes.LightGray, rect23)
                     If Zeit3CheckBox.Checked = False Then
-                        g.FillRectangle(New SolidBrush(Color.LightGray), rect24)
+                        g.FillRectangle(Brushes.LightGray, rect24)
                         If Zeit4CheckBox.Checked = False Then
-                            g.FillRectangle(New SolidBrush(Color.LightGray), rect25)
+                            g.FillRectangle(Brushes.LightGray, rect25)
                             ' With period 5 disabled, "off" lasts past the last column and wraps
                             ' around to the start of the day (rect4).
                             If Zeit5CheckBox.Checked = False Then
-                                g.FillRectangle(New SolidBrush(Color.LightGray), rect4)
+                                g.FillRectangle(Brushes.LightGray, rect4)
                                 ' rect26 and rect4 are always filled together. The time after the
                                 ' last column and the time before period 1 count as one stretch.
-                                g.FillRectangle(New SolidBrush(Color.LightGray), rect26)
+                                g.FillRectangle(Brushes.LightGray, rect26)
                             End If
                         End If
                     End If
@@ -322,18 +322,18 @@ Partial Public Class SPuni
 
         If Zeit2CheckBox.Checked = True Then
             If Zeit2DisplayAUS.Checked = True Then
-                g.FillRectangle(New SolidBrush(Color.LightGray), rect23)
+                g.FillRectangle(Brushes.LightGray, rect23)
                 If Zeit3CheckBox.Checked = False Then
-                    g.FillRectangle(New SolidBrush(Color.LightGray), rect24)
+                    g.FillRectangle(Brushes.LightGray, rect24)
                     If Zeit4CheckBox.Checked = False Then
-                        g.FillRectangle(New SolidBrush(Color.LightGray), rect25)
+                        g.FillRectangle(Brushes.LightGray, rect25)
                         ' Periods 2 to 5 wrap past the end of the day. They go on to gray rect4
                         ' and then the early columns, as long as those periods are disabled.
                         If Zeit5CheckBox.Checked = False Then
-                            g.FillRectangle(New SolidBrush(Color.LightGray), rect26)
-                            g.FillRectangle(New SolidBrush(Color.LightGray), rect4)
+                            g.FillRectangle(Brushes.LightGray, rect26)
+                            g.FillRectangle(Brushes.LightGray, rect4)
                             If Zeit1CheckBox.Checked = False Then
-                                g.FillRectangle(New SolidBrush(Color.LightGray), rect22)
+                                g.FillRectangle(Brushes.LightGray, rect22)
                             End If
                         End If
                     End If
@@ -345,16 +345,16 @@ Partial Public Class SPuni
 
         If Zeit3CheckBox.Checked = True Then
             If Zeit3DisplayAUS.Checked = True Then
-                g.FillRectangle(New SolidBrush(Color.LightGray), rect24)
+                g.FillRectangle(Brushes.LightGray, rect24)
                 If Zeit4CheckBox.Checked = False Then
-                    g.FillRectangle(New SolidBrush(Color.LightGray), rect25)
+                    g.FillRectangle(Brushes.LightGray, rect25)
                     If Zeit5CheckBox.Checked = False Then
-                        g.FillRectangle(New SolidBrush(Color.LightGray), rect26)
-                        g.FillRectangle(New SolidBrush(Color.LightGray), rect4)
+                        g.FillRectangle(Brushes.LightGray, rect26)
+                        g.FillRectangle(Brushes.LightGray, rect4)
                         If Zeit1CheckBox.Checked = False Then
-                            g.FillRectangle(New SolidBrush(Color.LightGray), rect22)
+                            g.FillRectangle(Brushes.LightGray, rect22)
                             If Zeit2CheckBox.Checked = False Then
-                                g.FillRectangle(New SolidBrush(Color.LightGray), rect23)
+                                g.FillRectangle(Brushes.LightGray, rect23)
                             End If
                         End If
                     End If
@@ -365,16 +365,16 @@ Partial Public Class SPuni
 
         If Zeit4CheckBox.Checked = True Then
             If Zeit4DisplayAUS.Checked = True Then
-                g.FillRectangle(New SolidBrush(Color.LightGray), rect25)
+                g.FillRectangle(Brushes.LightGray, rect25)
                 If Zeit5CheckBox.Checked = False Then
-                    g.FillRectangle(New SolidBrush(Color.LightGray), rect26)
-                    g.FillRectangle(New SolidBrush(Color.LightGray), rect4)
+                    g.FillRectangle(Brushes.LightGray, rect26)
+                    g.FillRectangle(Brushes.LightGray, rect4)
                     If Zeit1CheckBox.Checked = False Then
-                        g.FillRectangle(New SolidBrush(Color.LightGray), rect22)
+                        g.FillRectangle(Brushes.LightGray, rect22)
                         If Zeit2CheckBox.Checked = False Then
-                            g.FillRectangle(New SolidBrush(Color.LightGray), rect23)
+                            g.FillRectangle(Brushes.LightGray, rect23)
                             If Zeit3CheckBox.Checked = False Then
-                                g.FillRectangle(New SolidBrush(Color.LightGray), rect24)
+                                g.FillRectangle(Brushes.LightGray, rect24)
                             End If
                         End If
                     End If
@@ -385,16 +385,16 @@ Partial Public Class SPuni
 
         If Zeit5CheckBox.Checked = True Then
             If Zeit5DisplayAUS.Checked = True Then
-                g.FillRectangle(New SolidBrush(Color.LightGray), rect26)
-                g.FillRectangle(New SolidBrush(Color.LightGray), rect4)
+                g.FillRectangle(Brushes.LightGray, rect26)
+                g.FillRectangle(Brushes.LightGray, rect4)
                 If Zeit1CheckBox.Checked = False Then
-                    g.FillRectangle(New SolidBrush(Color.LightGray), rect22)
+                    g.FillRectangle(Brushes.LightGray, rect22)
                     If Zeit2CheckBox.Checked = False Then
-                        g.FillRectangle(New SolidBrush(Color.LightGray), rect23)
+                        g.FillRectangle(Brushes.LightGray, rect23)
                         If Zeit3CheckBox.Checked = False Then
-                            g.FillRectangle(New SolidBrush(Color.LightGray), rect24)
+                            g.FillRectangle(Brushes.LightGray, rect24)
                             If Zeit4CheckBox.Checked = False Then
-                                g.FillRectangle(New SolidBrush(Color.LightGray), rect25)
+                                g.FillRectangle(Brushes.LightGray, rect25)
                             End If
                         End If
                     End If
@@ -413,6 +413,9 @@ Partial Public Class SPuni
         g.DrawLine(pen, 12, 316, 781, 316)
         g.DrawLine(pen, 12, 416, 781, 416)
         g.DrawLine(pen, 12, 516, 781, 516)
+        pen.Dispose()
+        pen1.Dispose()
+        pen2.Dispose()
 
     End Sub
 
