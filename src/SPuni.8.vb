@@ -51,7 +51,7 @@ Partial Public Class SPuni
                 j += 1
             Loop While ((SerialPort1.BytesToRead < 6) And (j < 2))
 
-            If j = 2 Then
+            If SerialPort1.BytesToRead < 6 Then
                 MessageBox.Show(SPunitxtVerbindungsaufbau2, SPunitxtVerbindungsaufbau1, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Try
             End If
@@ -108,7 +108,7 @@ SaveDialog:
 
             If SaveFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Try
 
-            If SaveFileDialog1.CheckFileExists = True Then
+            If File.Exists(SaveFileDialog1.FileName) Then
                 Select Case (MessageBox.Show(SPunitxtersetzen1 & SaveFileDialog1.FileName & SPunitxtersetzen2, _
                                    "Garlavo GRS", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Warning))
                     Case Windows.Forms.DialogResult.Yes
@@ -197,6 +197,7 @@ Start:
 
                 'Schließen und Kopieren des Files
                 FileClose(FileNr)
+                FileNr = 0
                 FileCopy(FileName, SaveFileDialog1.FileName)
                 Kill(FileName)
             End If
@@ -248,6 +249,7 @@ Ende:
         End Try
 ' Also reached when the port cannot be opened, so Progress is closed even if it was never shown.
 Ausgang:
+        If FileNr <> 0 Then FileClose(FileNr)
         Me.Cursor = Cursors.Default
         Progress.Close()
     End Sub
