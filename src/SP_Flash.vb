@@ -153,7 +153,7 @@ BT_Aufbaubeginn:
 
         Loop While SerialPort1.BytesToRead < 6 And count < 2
 
-        If count = 2 Then
+        If SerialPort1.BytesToRead < 6 Then
             MessageBox.Show(SPFlashtxtVerbindungsaufbau2, SPFlashtxtVerbindungsaufbau1, _
                             MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Else

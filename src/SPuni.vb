@@ -116,7 +116,7 @@ Partial Public Class SPuni
                 Timer1.Enabled = True
                 zaehler += 1
             Loop Until SerialPort1.BytesToRead >= 6 Or zaehler >= 2      ' pendeln max. zwei Mal
-            If zaehler = 2 Then
+            If SerialPort1.BytesToRead < 6 Then
                 MessageBox.Show(SPuni_Sprachmodul.SPunitxtVerbindungsaufbau2, SPuni_Sprachmodul.SPunitxtVerbindungsaufbau1, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 GoTo Ende
             End If

@@ -147,7 +147,7 @@ Partial Public Class SR4
                 i = i + 1
             Loop Until SerialPort1.BytesToRead >= 6 Or i = 2
 
-            If i = 2 Then
+            If SerialPort1.BytesToRead < 6 Then
                 MessageBox.Show(SR4txtVerbindungsaufbau2, SR4txtVerbindungsaufbau1, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Try
             ElseIf SerialPort1.BytesToRead = 6 Then
@@ -403,7 +403,7 @@ Partial Public Class SR4
             i = i + 1
         Loop Until SerialPort1.BytesToRead >= 6 Or i = 2
 
-        If i = 2 Then
+        If SerialPort1.BytesToRead < 6 Then
             MessageBox.Show(SR4txtVerbindungsaufbau2, SR4txtVerbindungsaufbau1, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             SerialPort1.ReceivedBytesThreshold = 1
             Exit Sub
@@ -712,7 +712,7 @@ Partial Public Class SR4
                 i = i + 1
             Loop Until SerialPort1.BytesToRead >= 6 Or i = 2
 
-            If i = 2 Then
+            If SerialPort1.BytesToRead < 6 Then
                 MessageBox.Show(SR4txtVerbindungsaufbau2, SR4txtVerbindungsaufbau1, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Try
             ElseIf SerialPort1.BytesToRead = 6 Then
@@ -919,7 +919,7 @@ Partial Public Class SR4
             i = i + 1
         Loop Until SerialPort1.BytesToRead >= 6 Or i = 2
 
-        If i = 2 Then
+        If SerialPort1.BytesToRead < 6 Then
             MessageBox.Show(SR4txtVerbindungsaufbau2, SR4txtVerbindungsaufbau1, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             SerialPort1.ReceivedBytesThreshold = 1
             Exit Sub
@@ -995,7 +995,7 @@ Partial Public Class SR4
                 j = j + 1
             Loop Until SerialPort1.BytesToRead >= 6 Or j = 2
 
-            If j = 2 Then
+            If SerialPort1.BytesToRead < 6 Then
                 MessageBox.Show(SR4txtVerbindungsaufbau2, SR4txtVerbindungsaufbau1, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Try
             ElseIf SerialPort1.BytesToRead = 6 Then
@@ -1239,7 +1239,7 @@ Partial Public Class SR4
             j = j + 1
         Loop Until SerialPort1.BytesToRead >= 6 Or j = 2
 
-        If j = 2 Then
+        If SerialPort1.BytesToRead < 6 Then
             MessageBox.Show(SR4txtVerbindungsaufbau2, SR4txtVerbindungsaufbau1, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             SerialPort1.ReceivedBytesThreshold = 1
             Exit Sub

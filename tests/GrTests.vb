@@ -94,17 +94,7 @@ Public Class GrTests
 
     <Fact>
     Public Sub GrFc_ByHand_HandshakeAnsweredOnSecondTry()
-        Ui.Connect("COM8", Nothing)
-        Dim line = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "COM8.sign")
-        Dim sign As New Sign("GRM", "5.2", 7)
-        Dim late As New Threading.Thread(Sub()
-                                             Using s As New FileStream(line, FileMode.Open, FileAccess.Read, FileShare.ReadWrite, 1)
-                                                 s.ReadByte() : s.ReadByte() ' the first "n" goes unanswered
-                                                 sign.Attach(line)
-                                             End Using
-                                             sign.Send("N OK" & vbCrLf)
-                                         End Sub)
-        late.IsBackground = True : late.Start()
+        Dim late = Ui.ConnectLate("COM8", New Sign("GRM", "5.2", 7))
         Ui.Run(Sub()
                    Ui.Choose(Function(s) s.GR_FC_Rbutton, "COM8")
                    Dim f = Forms.GR_FC

@@ -33,6 +33,19 @@ Public Class SpFlashTests
     End Sub
 
     <Fact>
+    Public Sub HandshakeAnsweredOnSecondTry()
+        Dim late = Ui.ConnectLate("COM8", New Sign("GRM", "5.3", 198))
+        Ui.Run(Sub()
+                   Dim f = Open()
+                   f.DUE_überspringen.Checked = True : f.Speicher_löschen.Checked = False
+                   f.StartButton.PerformClick()
+                   Assert.Empty(Ui.Messages)
+                   Assert.True(f.SNok.Visible)
+               End Sub)
+        Assert.True(late.Join(5000))
+    End Sub
+
+    <Fact>
     Public Sub ThresholdOutOfRangeShowsItsTextAndSendsNothing()
         Dim sign = Ui.Connect("COM8", "GRM", "5.3", 198)
         sign.Measure(42)

@@ -37,6 +37,18 @@ Public Class SpuniSettingsTests
         f.Zeit1.Text = "" : f.Z1SW2.Text = "" : f.Z4SW0.Text = "" : f.Zeit1ListBox.SetItemChecked(0, False)
     End Sub
 
+    <Fact>
+    Public Sub ReadAnsweredOnSecondTry()
+        Ui.Connect("COM8", "GRM", "5.3", 198)
+        Ui.Run(Sub()
+                   Dim f = Open()
+                   Dim late = Ui.ConnectLate("COM8", New Sign("GRM", "5.3", 198))
+                   f.ReadSettingsButton.PerformClick()
+                   Assert.Contains(SPuni_Sprachmodul.SPunitxtSpannung, Ui.Messages.Single)
+                   Assert.True(late.Join(5000))
+               End Sub)
+    End Sub
+
     Private Sub Check(f As SPuni, v62 As Boolean)
         Assert.Equal({"030", "200", "060", "070"}, {f.SU.Text, f.SO.Text, f.SL1.Text, f.SL2.Text})
         Assert.Equal({True, True}, {f.blinkend.Checked, f.Bidirekt_CheckBox.Checked})

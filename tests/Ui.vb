@@ -139,4 +139,22 @@ Friend Module Ui
         Sign.Attach(Path.Combine(dir, port & ".sign"))
         Return Sign
     End Function
+
+    ''' <summary>
+    ''' A new line on port whose sign comes on only after the program's first "n" went unanswered,
+    ''' and answers the second; returns the thread that puts it on.
+    ''' </summary>
+    Public Function ConnectLate(port As String, sign As Sign) As Thread
+        Connect(port, Nothing)
+        Dim line = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, port & ".sign")
+        Dim late As New Thread(Sub()
+                                   Using s As New FileStream(line, FileMode.Open, FileAccess.Read, FileShare.ReadWrite, 1)
+                                       s.ReadByte() : s.ReadByte()
+                                       sign.Attach(line)
+                                   End Using
+                                   sign.Send("N OK" & vbCrLf)
+                               End Sub) With {.IsBackground = True}
+        late.Start()
+        Return late
+    End Function
 End Module
