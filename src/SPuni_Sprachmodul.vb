@@ -716,7 +716,7 @@ Module SPuni_Sprachmodul
                 SPunitxtSW4 = "Errore di impostazione della immagine!"
 
                 SPunitxtErfolgreich = "L'immagine è stato caricato con successo!"
-                SPunitxtErfolgreich2 = "L'immagine è stato caricato con successo!"
+                SPunitxtErfolgreich2 = "Le immagini sono state caricate con successo!"
                 SPunitxtKeinBild1 = "Nessuna immagine selezionata!"
                 SPunitxtKeinBild2 = "Nessuna immagine disponibile!"
 
@@ -807,15 +807,15 @@ Module SPuni_Sprachmodul
 
                 'Zeit
                 SPunitxtZeit1 = "BT Comm time settings"
-                SPunitxtZeit2 = "No reaction at setting date!"
-                SPunitxtZeit3 = "Wrong answer from Radar-device at setting date!"
-                SPunitxtZeit4 = "Error at setting date!"
+                SPunitxtZeit2 = "No reaction at setting time!"
+                SPunitxtZeit3 = "Wrong answer from Radar-device at setting time!"
+                SPunitxtZeit4 = "Error at setting time!"
                 SPunitxtZeit5 = "Tijd: "
 
                 'Datum
                 SPunitxtDatum1 = "BT Comm Date settings"
-                SPunitxtDatum2 = "No reaction at setting time!"
-                SPunitxtDatum3 = "Wrong answer from Radar-device at setting time!"
+                SPunitxtDatum2 = "No reaction at setting date!"
+                SPunitxtDatum3 = "Wrong answer from Radar-device at setting date!"
                 SPunitxtDatum4 = "Error at setting date!"
                 SPunitxtDatum5 = "Datum: "
 
@@ -1184,7 +1184,7 @@ Module SPuni_Sprachmodul
 
                 'Schwelle oben
                 SPunitxtSO1 = "BT Comm inställningar"
-                SPunitxtSO2 = "Fel svar från Radarenheten vid övre hastighetsgräns!"
+                SPunitxtSO2 = "Ingen reaktion vid inställning av övre hastighetsgräns!"
                 SPunitxtSO3 = "Fel svar från Radarenheten vid övre hastighetsgräns!"
                 SPunitxtSO4 = "Fel vid inställning av övre hastighetsgräns!"
 
@@ -1516,14 +1516,14 @@ Module SPuni_Sprachmodul
                 'Zeit
                 SPunitxtZeit1 = "Ajustes de hora en BT Comm"
                 SPunitxtZeit2 = "No hay respuesta al ajuste de hora"
-                SPunitxtZeit3 = "Respuesta erronea al ajuste de fecha"
-                SPunitxtZeit4 = "Error al ajuste de fecha."
+                SPunitxtZeit3 = "Respuesta erronea al ajuste de hora"
+                SPunitxtZeit4 = "Error al ajuste de hora."
                 SPunitxtZeit5 = "Hora: "
 
                 'Datum
                 SPunitxtDatum1 = "BT Comm Ajustes de fecha"
-                SPunitxtDatum2 = "No hay respuesta al ajuste de hora"
-                SPunitxtDatum3 = "Respuesta erronea al ajuste de hora"
+                SPunitxtDatum2 = "No hay respuesta al ajuste de fecha"
+                SPunitxtDatum3 = "Respuesta erronea al ajuste de fecha"
                 SPunitxtDatum4 = "Error al ajuste de fecha."
                 SPunitxtDatum5 = "Fecha: "
 
