@@ -119,8 +119,11 @@ Public Class SelectDevice
                 If Not SerialPort1.IsOpen Then                  ' Schnittstelle öffnen
                     SerialPort1.PortName = ComNrBox.Text
                     SerialPort1.Open()
-                    connected = Version_abfragen()              ' Version abfragen und parameter festlegen (Variable GlobalVariables.SG_Typ)
-                    SerialPort1.Close()
+                    Try
+                        connected = Version_abfragen()              ' Version abfragen und parameter festlegen (Variable GlobalVariables.SG_Typ)
+                    Finally
+                        SerialPort1.Close()
+                    End Try
                     GlobalVariables.COMPort = ComNrBox.Text
 
                     ' A failed detection returns without saving settings or hiding the form.
@@ -130,6 +133,8 @@ Public Class SelectDevice
                 Me.Cursor = Cursors.Default
                 MessageBox.Show(SelDev_Sprachmodul.SelDevtxtSchnittstelle1, SelDev_Sprachmodul.SelDevtxtSchnittstelle2, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
+            Finally
+                Me.Cursor = Cursors.Default
             End Try
 
             Select Case GlobalVariables.SG_Typ
