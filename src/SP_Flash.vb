@@ -375,11 +375,8 @@ Ordnexist:
 
                     Loop
 
-                    Dim tfOLD(0) As Integer
-                    tfOLD(0) = dateinummer
-
                     ' The file must be closed before FileCopy and Kill can use it.
-                    FileClose(tfOLD)
+                    FileClose(dateinummer)
                     On Error Resume Next
                     FileCopy(Dateiname, CommonDialog1.filename)
                     If Err.Number <> 0 Then

@@ -104,7 +104,6 @@ Partial Public Class SR4
         Dim dataS2() As Byte
         Dim anzDatensätze As Integer
         Dim h As Short
-        Dim m() As Integer
         Dim p As String
 
         ' Schnittstelle öffnen und Daten auslesen
@@ -328,10 +327,7 @@ Partial Public Class SR4
 
 
                 Loop
-                ReDim m(0)
-                m(0) = h
-
-                Call FileClose(m)
+                FileClose(h)
 
                 FileCopy(p, SaveFileDialog1.FileName)
                 FileSystem.Kill(p)
