@@ -121,7 +121,8 @@ Friend Module Ui
     ''' <summary>
     ''' Puts a new stand-in sign on the line: socat links a pty pair as port (beside the tests,
     ''' where Mono opens a relative port name) and port.sign, whose end the sign serves; with
-    ''' no model the line stays silent. socat ends itself after two idle minutes.
+    ''' no model the line stays silent. socat ends itself after two idle minutes and leaves the
+    ''' links, which by then may name a newer line.
     ''' </summary>
     Public Function Connect(port As String, model As String, Optional version As String = "1.00", Optional typ As Integer = 0) As Sign
         If Line IsNot Nothing AndAlso Not Line.HasExited Then Line.Kill() : Line.WaitForExit()
@@ -129,7 +130,7 @@ Friend Module Ui
         For Each name In {port, port & ".sign"}
             File.Delete(Path.Combine(dir, name))
         Next
-        Line = Process.Start(New ProcessStartInfo("socat", $"-T 120 pty,rawer,echo=0,link={port} pty,rawer,echo=0,link={port}.sign") With {.WorkingDirectory = dir, .UseShellExecute = False})
+        Line = Process.Start(New ProcessStartInfo("socat", $"-T 120 pty,rawer,echo=0,link={port},unlink-close=0 pty,rawer,echo=0,link={port}.sign,unlink-close=0") With {.WorkingDirectory = dir, .UseShellExecute = False})
         Dim waited = 0
         While Not File.Exists(Path.Combine(dir, port & ".sign")) And waited < 100
             Thread.Sleep(50) : waited += 1
