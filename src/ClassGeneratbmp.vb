@@ -13,15 +13,9 @@ Public Class generateBMP
         End Get
         Set(ByVal value As Integer)
             P_zoom = value
-            newShowGraphics.Dispose()
             bmpShow = New Bitmap(bmpPicture.Size.Width * P_zoom, bmpPicture.Size.Height * P_zoom)
             ' This rebuilds the graphics so the new scale takes effect, then clears both images.
-            newShowGraphics = Graphics.FromImage(bmpShow)
-            newShowGraphics.TextRenderingHint = System.Drawing.Text.TextRenderingHint.SingleBitPerPixel
-            newShowGraphics.InterpolationMode = Drawing2D.InterpolationMode.NearestNeighbor
-            newShowGraphics.PixelOffsetMode = Drawing2D.PixelOffsetMode.Half
-            newShowGraphics.ScaleTransform(P_zoom, P_zoom)
-            Call generateNewBMP()
+            Call setDefaults()
         End Set
     End Property
     Public Property rand() As Integer

@@ -106,7 +106,7 @@ N1:
             ' A second "n" is sent only when the first drew fewer than six bytes. If the second
             ' also draws fewer than six, the upload stops with the connection warning.
             If SerialPort1.BytesToRead < 6 And ZeitBit2 < 2 Then GoTo N1
-            If ZeitBit2 = 2 And SerialPort1.BytesToRead < 6 Then
+            If SerialPort1.BytesToRead < 6 Then
                 MessageBox.Show(SPunitxtVerbindungsaufbau2, SPunitxtVerbindungsaufbau1, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 GoTo Exit_Sub
             End If
