@@ -433,13 +433,12 @@ Partial Public Class SPuni
 
     ''' <summary>
     ''' The slot shows the dropped bitmap. The number stored in SW0 comes from ListView1's selected
-    ''' item, not from the drag data. This works only when the drag starts from ListView1 with an
-    ''' item selected and its text numeric. With no selection, SelectedItems(0) throws. With
-    ''' non-numeric text, CInt throws. Numbers above 100 are stored as "0", while 100 itself is
-    ''' kept. The same rules apply to every other slot's DragDrop handler.
+    ''' item, not from the drag data. With no item selected, the drop is ignored. With non-numeric
+    ''' text, CInt throws. Numbers above 100 are stored as "0", while 100 itself is kept. The same
+    ''' rules apply to every other slot's DragDrop handler.
     ''' </summary>
     Private Sub SW0PicBox_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles SW0PicBox.DragDrop
-        If e.Data.GetDataPresent(DataFormats.Bitmap) Then
+        If e.Data.GetDataPresent(DataFormats.Bitmap) And ListView1.SelectedItems.Count > 0 Then
             SW0PicBox.Image = CType(e.Data.GetData(DataFormats.Bitmap), Bitmap)
             If CInt(ListView1.SelectedItems(0).Text) > 100 Then
                 SW0.Text = "0"
@@ -458,7 +457,7 @@ Partial Public Class SPuni
     End Sub
 
     Private Sub SW1PicBox_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles SW1PicBox.DragDrop
-        If e.Data.GetDataPresent(DataFormats.Bitmap) Then
+        If e.Data.GetDataPresent(DataFormats.Bitmap) And ListView1.SelectedItems.Count > 0 Then
             SW1PicBox.Image = CType(e.Data.GetData(DataFormats.Bitmap), Bitmap)
             If CInt(ListView1.SelectedItems(0).Text) > 100 Then
                 SW1.Text = "0"
@@ -477,7 +476,7 @@ Partial Public Class SPuni
     End Sub
 
     Private Sub SW2PicBox_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles SW2PicBox.DragDrop
-        If e.Data.GetDataPresent(DataFormats.Bitmap) Then
+        If e.Data.GetDataPresent(DataFormats.Bitmap) And ListView1.SelectedItems.Count > 0 Then
             SW2PicBox.Image = CType(e.Data.GetData(DataFormats.Bitmap), Bitmap)
             If CInt(ListView1.SelectedItems(0).Text) > 100 Then
                 SW2.Text = "0"
@@ -496,7 +495,7 @@ Partial Public Class SPuni
     End Sub
 
     Private Sub Z1SW0PicBox_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Z1SW0PicBox.DragDrop
-        If e.Data.GetDataPresent(DataFormats.Bitmap) Then
+        If e.Data.GetDataPresent(DataFormats.Bitmap) And ListView1.SelectedItems.Count > 0 Then
             Z1SW0PicBox.Image = CType(e.Data.GetData(DataFormats.Bitmap), Bitmap)
             If CInt(ListView1.SelectedItems(0).Text) > 100 Then
                 Z1SW0.Text = "0"
@@ -515,7 +514,7 @@ Partial Public Class SPuni
     End Sub
 
     Private Sub Z1SW1PicBox_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Z1SW1PicBox.DragDrop
-        If e.Data.GetDataPresent(DataFormats.Bitmap) Then
+        If e.Data.GetDataPresent(DataFormats.Bitmap) And ListView1.SelectedItems.Count > 0 Then
             Z1SW1PicBox.Image = CType(e.Data.GetData(DataFormats.Bitmap), Bitmap)
             If CInt(ListView1.SelectedItems(0).Text) > 100 Then
                 Z1SW1.Text = "0"
@@ -534,7 +533,7 @@ Partial Public Class SPuni
     End Sub
 
     Private Sub Z1SW2PicBox_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Z1SW2PicBox.DragDrop
-        If e.Data.GetDataPresent(DataFormats.Bitmap) Then
+        If e.Data.GetDataPresent(DataFormats.Bitmap) And ListView1.SelectedItems.Count > 0 Then
             Z1SW2PicBox.Image = CType(e.Data.GetData(DataFormats.Bitmap), Bitmap)
             If CInt(ListView1.SelectedItems(0).Text) > 100 Then
                 Z1SW2.Text = "0"
@@ -554,7 +553,7 @@ Partial Public Class SPuni
     End Sub
 
     Private Sub Z2SW0PicBox_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Z2SW0PicBox.DragDrop
-        If e.Data.GetDataPresent(DataFormats.Bitmap) Then
+        If e.Data.GetDataPresent(DataFormats.Bitmap) And ListView1.SelectedItems.Count > 0 Then
             Z2SW0PicBox.Image = CType(e.Data.GetData(DataFormats.Bitmap), Bitmap)
             If CInt(ListView1.SelectedItems(0).Text) > 100 Then
                 Z2SW0.Text = "0"
@@ -573,7 +572,7 @@ Partial Public Class SPuni
     End Sub
 
     Private Sub Z2SW1PicBox_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Z2SW1PicBox.DragDrop
-        If e.Data.GetDataPresent(DataFormats.Bitmap) Then
+        If e.Data.GetDataPresent(DataFormats.Bitmap) And ListView1.SelectedItems.Count > 0 Then
             Z2SW1PicBox.Image = CType(e.Data.GetData(DataFormats.Bitmap), Bitmap)
             If CInt(ListView1.SelectedItems(0).Text) > 100 Then
                 Z2SW1.Text = "0"
@@ -592,7 +591,7 @@ Partial Public Class SPuni
     End Sub
 
     Private Sub Z2SW2PicBox_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Z2SW2PicBox.DragDrop
-        If e.Data.GetDataPresent(DataFormats.Bitmap) Then
+        If e.Data.GetDataPresent(DataFormats.Bitmap) And ListView1.SelectedItems.Count > 0 Then
             Z2SW2PicBox.Image = CType(e.Data.GetData(DataFormats.Bitmap), Bitmap)
             If CInt(ListView1.SelectedItems(0).Text) > 100 Then
                 Z2SW2.Text = "0"
@@ -611,7 +610,7 @@ Partial Public Class SPuni
     End Sub
 
     Private Sub Z3SW0PicBox_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Z3SW0PicBox.DragDrop
-        If e.Data.GetDataPresent(DataFormats.Bitmap) Then
+        If e.Data.GetDataPresent(DataFormats.Bitmap) And ListView1.SelectedItems.Count > 0 Then
             Z3SW0PicBox.Image = CType(e.Data.GetData(DataFormats.Bitmap), Bitmap)
             If CInt(ListView1.SelectedItems(0).Text) > 100 Then
                 Z3SW0.Text = "0"
@@ -630,7 +629,7 @@ Partial Public Class SPuni
     End Sub
 
     Private Sub Z3SW1PicBox_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Z3SW1PicBox.DragDrop
-        If e.Data.GetDataPresent(DataFormats.Bitmap) Then
+        If e.Data.GetDataPresent(DataFormats.Bitmap) And ListView1.SelectedItems.Count > 0 Then
             Z3SW1PicBox.Image = CType(e.Data.GetData(DataFormats.Bitmap), Bitmap)
             If CInt(ListView1.SelectedItems(0).Text) > 100 Then
                 Z3SW1.Text = "0"
@@ -649,7 +648,7 @@ Partial Public Class SPuni
     End Sub
 
     Private Sub Z3SW2PicBox_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Z3SW2PicBox.DragDrop
-        If e.Data.GetDataPresent(DataFormats.Bitmap) Then
+        If e.Data.GetDataPresent(DataFormats.Bitmap) And ListView1.SelectedItems.Count > 0 Then
             Z3SW2PicBox.Image = CType(e.Data.GetData(DataFormats.Bitmap), Bitmap)
             If CInt(ListView1.SelectedItems(0).Text) > 100 Then
                 Z3SW2.Text = "0"
@@ -668,7 +667,7 @@ Partial Public Class SPuni
     End Sub
 
     Private Sub Z4SW0PicBox_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Z4SW0PicBox.DragDrop
-        If e.Data.GetDataPresent(DataFormats.Bitmap) Then
+        If e.Data.GetDataPresent(DataFormats.Bitmap) And ListView1.SelectedItems.Count > 0 Then
             Z4SW0PicBox.Image = CType(e.Data.GetData(DataFormats.Bitmap), Bitmap)
             If CInt(ListView1.SelectedItems(0).Text) > 100 Then
                 Z4SW0.Text = "0"
@@ -687,7 +686,7 @@ Partial Public Class SPuni
     End Sub
 
     Private Sub Z4SW1PicBox_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Z4SW1PicBox.DragDrop
-        If e.Data.GetDataPresent(DataFormats.Bitmap) Then
+        If e.Data.GetDataPresent(DataFormats.Bitmap) And ListView1.SelectedItems.Count > 0 Then
             Z4SW1PicBox.Image = CType(e.Data.GetData(DataFormats.Bitmap), Bitmap)
             If CInt(ListView1.SelectedItems(0).Text) > 100 Then
                 Z4SW1.Text = "0"

@@ -19,12 +19,12 @@ Partial Public Class SPuni
     ''' that goes with it.
     ''' </summary>
     Private Sub Z4SW2PicBox_DragDrop(sender As Object, e As DragEventArgs) Handles Z4SW2PicBox.DragDrop
-        If (e.Data.GetDataPresent(DataFormats.Bitmap)) Then
+        If (e.Data.GetDataPresent(DataFormats.Bitmap)) And ListView1.SelectedItems.Count > 0 Then
             Z4SW2PicBox.Image = CType(e.Data.GetData(DataFormats.Bitmap), Bitmap)
             ' The number is read back from ListView1's current selection, not from the dropped
-            ' data. The drop therefore assumes the drag began in ListView1 with a numeric item
-            ' selected; SelectedItems(0) or CInt throws otherwise. Numbers above 100 are stored as
-            ' "0", in step with the image substitution in ListView1_MouseMove.
+            ' data, so a drop with no item selected is ignored; CInt throws on a non-numeric
+            ' item. Numbers above 100 are stored as "0", in step with the image substitution in
+            ' ListView1_MouseMove.
             If CInt(ListView1.SelectedItems(0).Text) > 100 Then
                 Z4SW2.Text = "0"
             Else
@@ -49,7 +49,7 @@ Partial Public Class SPuni
     ''' Same rules as Z4SW2PicBox_DragDrop, writing to Z5SW0.
     ''' </summary>
     Private Sub Z5SW0PicBox_DragDrop(sender As Object, e As DragEventArgs) Handles Z5SW0PicBox.DragDrop
-        If (e.Data.GetDataPresent(DataFormats.Bitmap)) Then
+        If (e.Data.GetDataPresent(DataFormats.Bitmap)) And ListView1.SelectedItems.Count > 0 Then
             Z5SW0PicBox.Image = CType(e.Data.GetData(DataFormats.Bitmap), Bitmap)
             If CInt(ListView1.SelectedItems(0).Text) > 100 Then
                 Z5SW0.Text = "0"
@@ -74,7 +74,7 @@ Partial Public Class SPuni
     ''' Same rules as Z4SW2PicBox_DragDrop, writing to Z5SW1.
     ''' </summary>
     Private Sub Z5SW1PicBox_DragDrop(sender As Object, e As DragEventArgs) Handles Z5SW1PicBox.DragDrop
-        If (e.Data.GetDataPresent(DataFormats.Bitmap)) Then
+        If (e.Data.GetDataPresent(DataFormats.Bitmap)) And ListView1.SelectedItems.Count > 0 Then
             Z5SW1PicBox.Image = CType(e.Data.GetData(DataFormats.Bitmap), Bitmap)
             If CInt(ListView1.SelectedItems(0).Text) > 100 Then
                 Z5SW1.Text = "0"
@@ -99,7 +99,7 @@ Partial Public Class SPuni
     ''' Same rules as Z4SW2PicBox_DragDrop, writing to Z5SW2.
     ''' </summary>
     Private Sub Z5SW2PicBox_DragDrop(sender As Object, e As DragEventArgs) Handles Z5SW2PicBox.DragDrop
-        If (e.Data.GetDataPresent(DataFormats.Bitmap)) Then
+        If (e.Data.GetDataPresent(DataFormats.Bitmap)) And ListView1.SelectedItems.Count > 0 Then
             Z5SW2PicBox.Image = CType(e.Data.GetData(DataFormats.Bitmap), Bitmap)
             If CInt(ListView1.SelectedItems(0).Text) > 100 Then
                 Z5SW2.Text = "0"

@@ -45,14 +45,19 @@ Public Class SpuniPictureTests
             Ui.Run(Sub()
                        Dim f = Open()
                        Assert.Equal({"0", "7"}, f.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
-                       f.ListView1.Items(1).Selected = True
                        ' The data the drag source offers, dropped on a slot.
                        Dim data As New DataObject(DataFormats.Bitmap, f.ImageList1.Images(1))
                        Dim drop As New DragEventArgs(data, 0, 0, 0, DragDropEffects.All, DragDropEffects.Copy)
+                       Dim dropOn = Sub() GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.Z2SW1PicBox, {drop})
+                       ' A bitmap dropped with no symbol selected, e.g. from another program, is ignored.
+                       Dim before = f.Z2SW1.Text
+                       dropOn()
+                       Assert.Equal(before, f.Z2SW1.Text)
+                       f.ListView1.Items(1).Selected = True
                        Dim raise = GetType(Control).GetMethod("OnDragEnter", BindingFlags.NonPublic Or BindingFlags.Instance)
                        raise.Invoke(f.Z2SW1PicBox, {drop})
                        Assert.Equal(DragDropEffects.Copy, drop.Effect)
-                       GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.Z2SW1PicBox, {drop})
+                       dropOn()
                        Assert.Equal("7", f.Z2SW1.Text)
                        ' The preview shows the slot's picture.
                        f.SW0.Text = "7"
