@@ -148,7 +148,7 @@ Public Class SelectDevice
                     ' "5.2" equals the literal 5.2 and the exact-value Cases match. Unlisted
                     ' values such as 4.4, or 0, reach Case Else.
                     Select Case GlobalVariables.Version
-                        Case 1 To 3.6        ' altes Softwaresystem	
+                        Case 1 To 3.5        ' altes Softwaresystem	
                             GR_S.Show()
 
                         Case 3.6

@@ -5,6 +5,8 @@ Public Class AutodetectTests
         Ui.Run(Sub() Assert.IsType(Of SR4)(Ui.Detect()))
         Ui.Connect("COM8", "GRM", "3.5", 6)
         Ui.Run(Sub() Assert.IsType(Of GR_S)(Ui.Detect()))
+        Ui.Connect("COM8", "GRM", "3.6", 6)
+        Ui.Run(Sub() Assert.IsType(Of GR_FC)(Ui.Detect()))
         Ui.Connect("COM8", "GRM", "5.2", 7)
         Ui.Run(Sub() Assert.IsType(Of GR_FC)(Ui.Detect()))
         Ui.Connect("COM8", "GRM", "5.3", 198)
