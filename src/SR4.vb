@@ -377,6 +377,8 @@ Partial Public Class SR4
             End If
 
         Catch exeption As Exception
+            ' The temp file is released, or the next download could not delete or reopen it.
+            If h > 0 Then FileClose(h)
             Beep()
             MessageBox.Show("Error: " & exeption.ToString)
         End Try
@@ -960,8 +962,12 @@ Partial Public Class SR4
         Try
             Cursor = Cursors.WaitCursor
             ' Connect also reads the record count and sets the threshold back to 1 before the
-            ' exchange below.
+            ' exchange below. It shows its own message when the port does not open.
             If Not (SerialPort1.IsOpen) Then Connect()
+            If Not (SerialPort1.IsOpen) Then
+                Cursor = Cursors.Default
+                Exit Sub
+            End If
         Catch exeption As Exception
             MessageBox.Show(SR4txtSchnittstelle1, SR4txtSchnittstelle2, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Cursor = Cursors.Default

@@ -46,13 +46,18 @@ Public Class Sr4Tests
     End Sub
 
     <Fact>
-    Public Sub UploadStopsOnThresholdOutOfRange()
+    Public Sub UploadStopsOnThresholdOutOfRangeOrPortNotOpening()
         Dim sign = Ui.Connect("COM8", "SR4")
         Ui.Run(Sub()
                    Dim w = Open()
                    w.SU.Text = "256"
                    w.UploadSettingsButton.PerformClick()
                    Assert.Equal(SR4_Sprachmodul.SR4txtWerte1 & ": " & SR4_Sprachmodul.SR4txtWerte2, Ui.Messages.Single)
+                   w.SU.Text = "35"
+                   w.ComNrBox.Text = "COM99"
+                   w.UploadSettingsButton.PerformClick()
+                   Assert.Equal(SR4_Sprachmodul.SR4txtSchnittstelle2 & ": " & SR4_Sprachmodul.SR4txtSchnittstelle1, Ui.Messages.Last)
+                   Assert.Equal(2, Ui.Messages.Count)
                End Sub)
         Assert.Equal("020", sign.Settings("SU"))
     End Sub
